@@ -219,6 +219,11 @@ Module BasLANLALIN113A
     Public Const DefDAOutForce As Short = 1
     Public Const DefDAOutDispl As Short = 1
     Public Const DefDAOutCommand As Short = 2
+    Public Enum DacOutSel As Short
+        Zero = DefDAOutOff
+        Voltage = DefDAOutForce
+        Position = DefDAOutDispl
+    End Enum
 
     'ROMバージョン
     Private Const DefRomV800 As String = "V800"

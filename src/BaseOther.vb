@@ -296,9 +296,9 @@ Module BaseOther
         If flg Then
             ' -1 and -2 are HWND_TOPMOST and HWND_NOTOPMOST. Flags 3 keep the window's size and
             ' position.
-            SetWindowPos(from.hwnd, -1, 0, 0, 0, 0, 3)
+            SetWindowPos(from.Handle.ToInt32(), -1, 0, 0, 0, 0, 3)
         Else
-            SetWindowPos(from.hwnd, -2, 0, 0, 0, 0, 3)
+            SetWindowPos(from.Handle.ToInt32(), -2, 0, 0, 0, 0, 3)
         End If
 
     End Sub

@@ -118,6 +118,7 @@ Module BaseVariable
         Dim SpecNo As Short
     End Structure
     Structure lConditionForm
+        Dim lReDispFlg As Short
 
         Dim flgScreenFront As Short
         Dim flgPanelRock As Short

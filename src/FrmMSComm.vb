@@ -5,6 +5,10 @@ Partial Friend Class frmMSComm
 
     '通信用定数
     Const DefCmdEOFHEX As Integer = 26 'EOF
+    Const cr As String = vbCr
+    Const LANLALIN_OK As Short = 0
+    Const LANLALIN_COM_REVE_NG As Short = 1
+    Const LANLALIN_RSTOUTERR As Short = 8
     ''' <summary>
     ''' Queued in place of Chr(26). Readers skip any line that is exactly this text, including a
     ''' real received line "EOF".
@@ -288,9 +292,7 @@ InputDataCRErr:
 
             MSComm1.CommPort = lComm.PortNo.Data
 
-            ' The four fields are joined with no separator added, so they must form a complete
-            ' Settings string on their own.
-            lTmp = lComm.BaundRate.Data & lComm.Parity.Data & lComm.DataBits.Data & lComm.StopBit.Data
+            lTmp = lComm.BaundRate.Data & "," & lComm.Parity.Data & "," & lComm.DataBits.Data & "," & lComm.StopBit.Data
             MSComm1.Settings = lTmp
 
             MSComm1.RThreshold = lComm.RThreshold

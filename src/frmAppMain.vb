@@ -18,6 +18,17 @@ Friend Class frmAppMain
     Const DefLoadBaseGraph As Short = 16
     Const DefDataPrint As Short = 17
     Const DefCSVSaveTestData As Short = 18
+    Const DefExit As Short = 19
+    Const DefLoadCSVDat As Short = 23
+    Const DefSaveCsvData As Short = 24
+    Const DefCalibration As Short = 25
+    Const DefNone As Short = 0
+    Const DefDone As Short = DefSubExit
+    Const DefJobEnd As Short = 255
+    Const DefInitialPos As Short = 0
+    Const DefDataView As Short = 1
+    Const DefReDisp As Short = 1
+    Const DefGraphCopyMsg As Short = 10
 
 	Const DefDispSystem As Short = 20
 	Const DefDispMaintenance As Short = 21
@@ -588,6 +599,7 @@ Friend Class frmAppMain
         Dim lSt0 As String
         Dim lSel1 As Short
         Dim lReloadFlg As Short
+        Dim Lerr_Message As Short
 
 
         lDoneFlg = DefDone
@@ -645,17 +657,6 @@ Friend Class frmAppMain
                     Call JobFlgSet(DefNone)
                 Case DefSaveCsvData
 
-                Case DefOpenConditionFile
-                    Call JobFlgSet(DefNone)
-
-                Case DefSaveConditionFile
-                    Call JobFlgSet(DefNone)
-
-                Case DefLoadData
-                    Call JobFlgSet(DefNone)
-
-                Case DefSaveWaveData
-                    Call JobFlgSet(DefNone)
                 Case DefLoadBaseGraph
                 Case DefDataPrint
                     If GFlg.FullVersion = DefNone Then
@@ -672,7 +673,7 @@ Friend Class frmAppMain
                     ' While a test is running, the exit request is neither confirmed nor cleared.
                     If lVal.NowTesttingFlg <> 0 Then
                     ElseIf SetDefMessage(9) = MsgBoxResult.Yes Then
-                        lDoneFlg = DefDone
+                        lDoneFlg = DefrmAppMainExit
                     Else
                         Call JobFlgSet(DefNone)
                     End If
@@ -842,16 +843,16 @@ Friend Class frmAppMain
             End Select
             ' Reads lJobFlg again, after the first Select may have replaced it through JobFlgSet.
             Select Case lJobFlg
-                Case DefLoadCondFile
+                Case DefOpenConditionFile
                     Call frmCondSetting.LoadSetting(DefInitialPos, "")
                     frmDispChange.TabStrip1.Tabs(1).Selected = True
 
                     Call JobFlgSet(DefNone)
-                Case DefSaveCondFile
+                Case DefSaveConditionFile
 
                     Call frmCondSetting.SaveSetting(DefInitialPos, "")
                     Call JobFlgSet(DefNone)
-                Case DefLoadWaveGraph
+                Case DefLoadData
                     Call frmTestMain.LoadData(DefInitialPos, "")
 
 
@@ -883,6 +884,12 @@ Friend Class frmAppMain
 
 
     End Function
+    ''' <summary>
+    ''' Brings gGraphDataNO into the samples and shows that sample.
+    ''' </summary>
+    Sub DispSetNoJob()
+        Call CursorMoveCheck(DefCursorSet, gGraphDataNO)
+    End Sub
     ''' <summary>
     ''' Keeps the previous job in lOldJobFlg.
     ''' </summary>

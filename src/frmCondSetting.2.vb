@@ -383,7 +383,7 @@ Partial Friend Class frmCondSetting
     Private Sub TxtTestSpeed_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTestSpeed.KeyPress
         ' A result of 0 from fInputKeyCodeCheck rejects the key. Setting Handled keeps the
         ' character out of the text box.
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then
             e.Handled = True
         End If
 
@@ -430,7 +430,7 @@ Partial Friend Class frmCondSetting
 
     Private Sub TxtReturnSpeed_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtReturnSpeed.KeyPress
         ' The same key filter is used as for the test speed.
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then e.Handled = True
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then e.Handled = True
     End Sub
 
     Private Sub TxtReturnSpeed_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtReturnSpeed.TextChanged
@@ -463,7 +463,7 @@ Partial Friend Class frmCondSetting
 
     Private Sub TxtManualSpeed_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtManualSpeed.KeyPress
         ' The same key filter is used as for the test speed.
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then e.Handled = True
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then e.Handled = True
 
     End Sub
 
@@ -494,7 +494,7 @@ Partial Friend Class frmCondSetting
     End Sub
 
     Private Sub TxtCompForceValue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCompForceValue.KeyPress
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then
             e.Handled = True
         End If
 
@@ -530,7 +530,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
     Private Sub TxtCompDispValue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtCompDispValue.KeyPress
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then
             e.Handled = True
         End If
 
@@ -585,7 +585,7 @@ Partial Friend Class frmCondSetting
     End Sub
 
     Private Sub TxtTriggerForce_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTriggerForce.KeyPress
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then
             e.Handled = True
         End If
 
@@ -622,7 +622,7 @@ Partial Friend Class frmCondSetting
     End Sub
 
     Private Sub TxtTriggerDispl_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtTriggerDispl.KeyPress
-        If fInputKeyCodeCheck(e.KeyChar, False, True) = 0 Then
+        If fInputKeyCodeCheck(Asc(e.KeyChar), False, True) = 0 Then
             e.Handled = True
         End If
 

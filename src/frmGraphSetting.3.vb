@@ -442,6 +442,7 @@ EndPrc:
         ' above.
         CmbYAxisSelect.SelectedIndex = lVal.GraphS.YAIndex
         CmbXAxisSelect.SelectedIndex = lVal.GraphS.XAIndex
+        k = lVal.GraphS.XAIndex : l = lVal.GraphS.YAIndex
         CmbLineStyl.SelectedIndex = 0
 
         InitFXGrid()

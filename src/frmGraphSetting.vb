@@ -131,6 +131,7 @@ Partial Friend Class frmGraphSetting
     ''' <summary>
     ''' The background colour uses the same Integer form as the curve colour.
     ''' </summary>
+    Private k As Short, l As Short, m As Short
     Private lBackColor As Integer 'グラフ背景色の設定
 
 End Class
