@@ -2172,8 +2172,9 @@ L1:
         ErrNo = DefFileOK
         ' The command file is looked for beside the executable.
         LanlalinVal.ObjectAttrFileName = My.Application.Info.DirectoryPath & "\" & DefCommandFileName
-        ' flg DefFileOK loads the file, and flg 1 skips loading and rebuilds the defaults. Any
-        ' other value does neither.
+        ' flg is the FileInit bit mask: bit 1 (/init sys) rebuilds the defaults, otherwise the
+        ' file is loaded.
+        flg = flg And 1
         If flg = DefFileOK Then
             If SetCommandItem() = DefFileOK Then
                 ' The file stores asterisks in the password rows, so the real commands are

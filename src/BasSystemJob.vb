@@ -143,7 +143,8 @@ Module BasSystemJob
         SetDataStr(lbuf, lcnt, "TimeItem", 2, lVal.TimeItem(2))
         SetDataStr(lbuf, lcnt, "TimeItem", 3, lVal.TimeItem(3))
         SetDataStr(lbuf, lcnt, "TimeItem", 4, lVal.TimeItem(4))
-        SetDataStr(lbuf, lcnt, "SpeedItem", 1, lVal.SpeedItem)
+        SetDataStr(lbuf, lcnt, "SpeedItemV800", 1, gTmpSpeedItem(0))
+        SetDataStr(lbuf, lcnt, "SpeedItemV900", 1, gTmpSpeedItem(1))
 
         SysVal.PutData(1, lbuf, lcnt, "")
 

@@ -70,7 +70,7 @@ Module BaseFileJob
 					If .FileName = "" Then
 						GoTo ErrExit
 					End If
-					FName = .FileName
+					FName = Replace(.FileName, "/", "\")
 					.Dispose()
 					If file_presence_check(CStr(ret), DefVbTrue) = 7 Then
 						ret = "" 'NO処理
@@ -87,7 +87,7 @@ Module BaseFileJob
 					If .FileName = "" Then
 						GoTo ErrExit
 					End If
-					FName = .FileName
+					FName = Replace(.FileName, "/", "\")
 					.Dispose()
 					If file_presence_check(CStr(ret), DefVbTrue) = 7 Then
 						ret = "" 'NO処理
@@ -104,7 +104,7 @@ Module BaseFileJob
 					If .FileName = "" Then
 						GoTo ErrExit
 					End If
-					FName = .FileName
+					FName = Replace(.FileName, "/", "\")
 					.Dispose()
 					If file_presence_check(CStr(ret), DefVbTrue) = 7 Then
 						ret = "" 'NO処理
@@ -127,6 +127,7 @@ Module BaseFileJob
 					If SaveDlg.FileName = "" Then
 						GoTo ErrExit
 					End If
+					SaveDlg.FileName = Replace(SaveDlg.FileName, "/", "\")
 					' For "C:\data\abc.csv": fname2 = "abc.csv", fname_hen = "abc", file_path =
 					' "C:\data\", so the name checked is "C:\data\abc_Ods.csv".
 					fname2 = Mid(SaveDlg.FileName, InStrRev(SaveDlg.FileName, "\") + 1)
@@ -162,7 +163,7 @@ ReSelect:
 					If .FileName = "" Then
 						GoTo ErrExit
 					End If
-					FName = .FileName
+					FName = Replace(.FileName, "/", "\")
 					.Dispose()
 				End With
 			Case 8
@@ -177,7 +178,7 @@ ReSelect:
 					If .FileName = "" Then
 						GoTo ErrExit
 					End If
-					FName = .FileName
+					FName = Replace(.FileName, "/", "\")
 					.Dispose()
 				End With
 			Case 5
@@ -193,7 +194,7 @@ ReSelect:
 					If .FileName = "" Then
 						GoTo ErrExit
 					End If
-					FName = .FileName
+					FName = Replace(.FileName, "/", "\")
 					.Dispose()
 				End With
 			Case 6
@@ -215,7 +216,7 @@ ReSelect:
 					' FName is appended to, not reset. Each selected path is followed by a comma,
 					' so two files give "a.csv,b.csv,".
 					For	Each FwName In r
-						FName = FName & FwName & ","
+						FName = FName & Replace(FwName, "/", "\") & ","
 					Next FwName
 					.Dispose()
 				End With

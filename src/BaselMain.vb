@@ -103,8 +103,8 @@ Module BaselMain
         End If
         If GFlg.InitDisp <> 999 Then
 
-            ' The port is marked closed first so GageinfoSet opens it itself. Starting from 1, or
-            ' from OfflineCount under /com on, this runs; /com off, or an OfflineCount of 0, skips
+            ' The port is marked closed first so GageinfoSet opens it itself. Starting from 1 (also
+            ' under /com on), this runs; /com off, or an OfflineCount of 0, skips
             ' all instrument access.
             If GFlg.CommPortInit >= 1 Then
                 GFlg.CommPortInit = 0
@@ -223,7 +223,7 @@ Module BaselMain
                 Case "/com off"                              'コミュニケーション操作せず
                     GFlg.CommPortInit = 0
                 Case "/com on"                               'コミュニケーション操作する
-                    GFlg.CommPortInit = lVal.OfflineCount
+                    GFlg.CommPortInit = 1
                 Case "/disp about"                           'Aboutダイアログ表示
                     GFlg.InitDisp = 9
                 Case "/disp cond"                            '試験条件入力画面表示

@@ -152,9 +152,6 @@ L0:
             FileClose(fnum)
             Start = False
             SetData = DefFileEOF
-
-        Else
-            SetData = DefRetLine
         End If
         Exit Function
 L0:

@@ -446,6 +446,7 @@ Partial Friend Class frmCondSetting
 		Input(FNo, lVal.DisplItem(0).cFormat) '変位フォーマット
 		Input(FNo, lVal.ForceItem(0).cFormat) '荷重フォーマット
 		'CHANNEL1 = FORCE
+		Input(FNo, ss)
 		Input(FNo, lVal.ForceItem(0).cDecimalPont) '荷重小数点位置
 		Input(FNo, lVal.DisplItem(0).cDecimalPont) '変位小数点位置
 		Input(FNo, lVal.TimeItem(0).cDecimalPont) '時間小数点位置

@@ -1,0 +1,16 @@
+# Brings up what the program talks to on this machine (sourced by stubs/start.sh and tests/run.sh):
+# the CUPS printer (cups-pdf, jobs become PDFs in ~/PDF) and the instrument stand-in on a socat
+# pty pair, with COMPORT8 pointing the program's MSComm port 8 at the near end. Stopped on exit.
+top=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
+pids=()
+standins_down() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null; done; }
+trap standins_down EXIT
+if ! lpstat -r >/dev/null 2>&1; then /usr/sbin/cupsd; sleep 1; fi
+if ! lpstat -v PDF >/dev/null 2>&1; then
+  lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null && lpadmin -d PDF
+fi
+tty=/tmp/velnovex-tty.$$
+socat pty,raw,echo=0,link=$tty.0 pty,raw,echo=0,link=$tty.1 & pids+=($!)
+for i in $(seq 50); do [ -e $tty.1 ] && break; sleep 0.1; done
+mono "$top/stubs/Instrument/bin/Debug/net48/Instrument.exe" $tty.1 ${INSTRUMENT_VERSION:-V801} 2>>/tmp/velnovex-instrument.log & pids+=($!)
+export COMPORT8=$tty.0 MONO_IOMAP=all

@@ -1,0 +1,102 @@
+' Test helpers: every form lives on one UI thread; a program run is the program's own
+' BaselMain.Main, while a timer on that thread plays the user's steps between its DoEvents,
+' clicks the answers to its message boxes and notes each message shown.
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+Friend Module Driver
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    ''' <summary>Texts of the message boxes shown, in order.</summary>
+    Public ReadOnly Shown As New List(Of String)
+    ''' <summary>Button texts to click on the next message boxes; "OK"/"Yes" when empty.</summary>
+    Public ReadOnly Answers As New Queue(Of String)
+
+    ''' <summary>The program's own default form instances.</summary>
+    Public ReadOnly Property Forms As Global.VELNOVEX.My.MyProject.MyForms
+        Get
+            Return Global.VELNOVEX.My.MyProject.Forms
+        End Get
+    End Property
+
+    Public Sub OnUi(ByVal a As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      For Each w In Work.GetConsumingEnumerable()
+                                          w()
+                                      Next
+                                  End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+        End If
+        Dim err As Exception = Nothing
+        Dim done As New ManualResetEvent(False)
+        Work.Add(Sub()
+                     Try
+                         a()
+                     Catch ex As Exception
+                         err = ex
+                     End Try
+                     done.Set()
+                 End Sub)
+        If Not done.WaitOne(180000) Then Throw New TimeoutException("UI thread")
+        If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+    End Sub
+
+    ''' <summary>Clicks the queued answer on an open message box; returns True if one was open.</summary>
+    Public Function AnswerMessageBox() As Boolean
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
+            Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Shown.Add(CStr(t.GetValue(f)))
+            Dim want As String = If(Answers.Count > 0, Answers.Dequeue(), "")
+            Dim buttons = f.Controls.OfType(Of Button)().ToList()
+            Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = want)
+            If b Is Nothing Then b = buttons.FirstOrDefault(Function(x) "OK Yes".Contains(x.Text.Replace("&", "")))
+            b.PerformClick()
+            Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Runs BaselMain.Main on the UI thread. Each step is tried on every tick (with message boxes
+    ''' answered first) until it returns True; after the last step the main window is closed with
+    ''' the Exit job, answered Yes.
+    ''' </summary>
+    Public Sub RunProgram(ByVal ParamArray steps() As Func(Of Boolean))
+        Shown.Clear()
+        OnUi(Sub()
+                 Dim i As Integer = 0
+                 Dim started = Now
+                 Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
+                 AddHandler tm.Tick, Sub()
+                                         tm.Stop()
+                                         If Not AnswerMessageBox() AndAlso lJobFlg = 0 AndAlso (Now - started).TotalSeconds < 150 Then
+                                             If i < steps.Length Then
+                                                 If steps(i)() Then i += 1
+                                             ElseIf Application.OpenForms.OfType(Of frmAppMain).Any() Then
+                                                 Answers.Enqueue("Yes")
+                                                 Forms.frmAppMain.MnuExit_Click(Nothing, Nothing)
+                                                 i += 1
+                                             End If
+                                         End If
+                                         tm.Start()
+                                     End Sub
+                 tm.Start()
+                 BaselMain.Main()
+                 tm.Dispose()
+                 Assert.True(i > steps.Length, "steps done: " & i)
+             End Sub)
+    End Sub
+
+    ''' <summary>A step that posts a main-menu job once the main loop runs.</summary>
+    Public Function Job(ByVal click As Action) As Func(Of Boolean)
+        Return Function()
+                   If Not Application.OpenForms.OfType(Of frmAppMain).Any() Then Return False
+                   click()
+                   Return True
+               End Function
+    End Function
+End Module
