@@ -201,6 +201,7 @@ Friend Class frmAppMain
                 lVal.TestTime = 0
 
                 lVal.ApriCount = 1
+                lVal.ApriRate = 1
                 lVal.MoveAvrage = 0
                 lVal.MultiplierForce = 1
 
@@ -262,8 +263,8 @@ Friend Class frmAppMain
     End Sub
     ''' <summary>
     ''' Online, this sends the status command, reads the conditions from the amplifier and applies
-    ''' the panel lock from lVal.flgPanelRock. Offline, it only hides the progress bar and shows the
-    ''' amplifier form.
+    ''' the panel lock from lVal.flgPanelRock. Offline, it only hides the progress bar. Either way
+    ''' the amplifier form is shown.
     ''' </summary>
     Private Sub OnLineJob()
         If GFlg.CommPortInit >= 1 Then
@@ -274,8 +275,8 @@ Friend Class frmAppMain
             frmAmpCondition.DispStatus(255, 255)
         Else
             frmProgressBar.Hide()
-            frmAmpCondition.Show()
         End If
+        frmAmpCondition.Show()
 
         frmDispChange.Show()
         frmDispChange.Update()

@@ -1,10 +1,16 @@
 # Brings up what the program talks to on this machine (sourced by stubs/start.sh and tests/run.sh):
-# the CUPS printer (cups-pdf, jobs become PDFs in ~/PDF) and the instrument stand-in on a socat
+# a display (Xvfb with the openbox window manager, which WinForms needs for its Activated events)
+# when none is set, the CUPS printer (cups-pdf, jobs become PDFs in ~/PDF) and the instrument stand-in on a socat
 # pty pair, with COMPORT8 pointing the program's MSComm port 8 at the near end. Stopped on exit.
 top=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
 pids=()
 standins_down() { for p in "${pids[@]}"; do kill "$p" 2>/dev/null; done; }
 trap standins_down EXIT
+if [ -z "$DISPLAY" ]; then
+  export DISPLAY=:$((100 + $$ % 100))
+  Xvfb $DISPLAY -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 & pids+=($!)
+  sleep 1; openbox >/dev/null 2>&1 & pids+=($!)
+fi
 if ! lpstat -r >/dev/null 2>&1; then /usr/sbin/cupsd; sleep 1; fi
 if ! lpstat -v PDF >/dev/null 2>&1; then
   lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null && lpadmin -d PDF

@@ -6,5 +6,4 @@ top=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$top/src" -nologo -v q && dotnet build "$top/stubs/Instrument" -nologo -v q
 source "$top/stubs/standins.sh"
 cd "$top/src/bin/Debug"
-if [ -n "$DISPLAY" ]; then mono LANLALIN-3001.exe "$@"
-else xvfb-run -a -s "-screen 0 1280x1024x24" mono LANLALIN-3001.exe "$@"; fi
+mono LANLALIN-3001.exe "$@"

@@ -7,7 +7,7 @@ dotnet build "$top/tests" -nologo -v q && dotnet build "$top/stubs/Instrument" -
 source "$top/stubs/standins.sh"
 cd "$top/tests/bin/Debug"
 set +e
-xvfb-run -a -s "-screen 0 1280x1024x24" mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe \
   Tests.dll -noappdomain -parallel none -xml results.xml "$@"
 rc=$?
 total=$(grep -o 'total="[0-9]*"' results.xml | head -1 | tr -dc 0-9)
