@@ -44,24 +44,39 @@ Friend Module Driver
         If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
     End Sub
 
-    ''' <summary>Clicks the queued answer on an open message box; returns True if one was open.</summary>
+    ''' <summary>
+    ''' Answers an open message box (clicks the queued button text, else OK/Yes, and notes its
+    ''' text) or file dialog (types a queued path starting with "/" and clicks Open/Save, else
+    ''' Cancel; notes "dialog: title"). Returns True if one was open.
+    ''' </summary>
     Public Function AnswerMessageBox() As Boolean
-        For Each f As Form In Application.OpenForms
-            If f.GetType().Name <> "MessageBoxForm" OrElse Not f.Visible Then Continue For
-            Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-            Shown.Add(CStr(t.GetValue(f)))
-            Dim want As String = If(Answers.Count > 0, Answers.Dequeue(), "")
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Visible Then Continue For
             Dim buttons = f.Controls.OfType(Of Button)().ToList()
-            Dim b = buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = want)
-            If b Is Nothing Then b = buttons.FirstOrDefault(Function(x) "OK Yes".Contains(x.Text.Replace("&", "")))
-            b.PerformClick()
+            Dim want As String
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim t = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Shown.Add(CStr(t.GetValue(f)))
+                want = If(Answers.Count > 0, Answers.Dequeue(), "")
+                If Not buttons.Any(Function(x) x.Text.Replace("&", "") = want) Then want = If(buttons.Any(Function(x) x.Text = "OK"), "OK", "Yes")
+            ElseIf f.GetType().Name = "DialogForm" AndAlso buttons.Any(Function(x) x.Text = "Cancel") Then
+                Shown.Add("dialog: " & f.Text)
+                want = "Cancel"
+                If Answers.Count > 0 AndAlso Answers.Peek().StartsWith("/") Then
+                    f.Controls.OfType(Of ComboBox)().First(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown).Text = Answers.Dequeue()
+                    want = buttons.First(Function(x) x.Text = "Open" OrElse x.Text = "Save").Text
+                End If
+            Else
+                Continue For
+            End If
+            buttons.First(Function(x) x.Text.Replace("&", "") = want).PerformClick()
             Return True
         Next
         Return False
     End Function
 
     ''' <summary>
-    ''' Runs BaselMain.Main on the UI thread. Each step is tried on every tick (with message boxes
+    ''' Starts the program as BaselMain.Main does, on the UI thread. Each step is tried on every tick (with message boxes
     ''' answered first) until it returns True; after the last step the main window is closed with
     ''' the Exit job, answered Yes.
     ''' </summary>
@@ -85,7 +100,12 @@ Friend Module Driver
                                          tm.Start()
                                      End Sub
                  tm.Start()
-                 BaselMain.Main()
+                 ' BaselMain.Main without its last step, ProguramEndJob, which ends the process.
+                 GetType(BaselMain).GetMethod("MainInitJob", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
+                 lVal.GraphS.ReDrawGraphFlg = 1
+                 Forms.frmAppMain.Show()
+                 Forms.frmAppMain.mainjob()
+                 If GFlg.CommPortInit >= 1 Then ComInitJob(0)
                  tm.Dispose()
                  Assert.True(i > steps.Length, "steps done: " & i)
              End Sub)
