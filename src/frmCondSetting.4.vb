@@ -318,9 +318,9 @@ Partial Friend Class frmCondSetting
         ' Codes 0 to 6 each pick a colour. Code 0 and any unlisted code give the same default.
         Select Case lAtt
             Case 0
-                ' FromWin32 reads the value in blue-green-red order, with the low byte as red.
-                lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&H80000005)
+                lObj.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
             Case 1
+                ' FromWin32 reads the value in blue-green-red order, with the low byte as red.
                 lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&HC0FFFF)
             Case 2
                 lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&HC0C0FF)
@@ -333,7 +333,7 @@ Partial Friend Class frmCondSetting
             Case 6
                 lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&HFFFF)
             Case Else
-                lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&H80000005)
+                lObj.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
         End Select
     End Sub
 End Class
