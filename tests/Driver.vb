@@ -1,6 +1,8 @@
 ' Test helpers: every form lives on one UI thread; a program run is the program's own
 ' BaselMain.Main, while a timer on that thread plays the user's steps between its DoEvents,
-' clicks the answers to its message boxes and notes each message shown.
+' clicks the answers to its message boxes and notes each message shown. Run through tests/run.sh:
+' in the runner's own AppDomain (never -noappdomain) the program's My.Application.Info names
+' LANLALIN-3001.exe and its folder, as in a real start.
 Imports System.Collections.Concurrent
 Imports System.Threading
 

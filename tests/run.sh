@@ -6,10 +6,10 @@ top=$(cd "$(dirname "$0")/.." && pwd)
 dotnet build "$top/tests" -nologo -v q && dotnet build "$top/stubs/Instrument" -nologo -v q
 source "$top/stubs/standins.sh"
 cd "$top/tests/bin/Debug"
-# The runner is copied beside the program: the program finds its files beside the entry assembly.
-cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit* .
 set +e
-mono xunit.console.exe Tests.dll -noappdomain -parallel none -xml results.xml "$@"
+# The tests run in their own AppDomain, not shadow-copied, so the program's My.Application.Info
+# names LANLALIN-3001 in this folder (with -noappdomain it would name the runner).
+mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none -xml results.xml "$@"
 rc=$?
 total=$(grep -o 'total="[0-9]*"' results.xml | head -1 | tr -dc 0-9)
 failed=$(grep -o 'failed="[0-9]*"' results.xml | head -1 | tr -dc 0-9)
