@@ -215,7 +215,7 @@ Partial Class frmTestMain
         Me.DataGridView1.RowTemplate.DefaultCellStyle.ForeColor = System.Drawing.SystemColors.WindowText
         Me.DataGridView1.RowTemplate.DefaultCellStyle.SelectionBackColor = System.Drawing.SystemColors.Window
         Me.DataGridView1.RowTemplate.DefaultCellStyle.SelectionForeColor = System.Drawing.SystemColors.WindowText
-        Me.DataGridView1.RowTemplate.Height = 17
+        Me.DataGridView1.RowTemplate.Height = 21
         '
         'DataGridViewTextBoxColumn1
         '
