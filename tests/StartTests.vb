@@ -1,17 +1,26 @@
 Public Class StartTests
     ' Exit asks and ends the program only on Yes; a job that changes screens (New test) leaves it
-    ' running (frmAppMain.MainMenuJob's DefrmAppMainExit / DefDone rule).
+    ' running (frmAppMain.MainMenuJob's DefrmAppMainExit / DefDone rule). New test offers to save
+    ' unsaved test files, then deletes Temp\*.csv (TempFolderCheck).
     <Fact>
     Public Sub ExitEndsTheProgramAndNewTestOnlyRefreshes()
         Dim afterNewTest As Boolean
-        RunProgram(Job(Sub() Forms.frmAppMain.MnuNewTest_Click(Nothing, Nothing)),
+        Dim temp As String = ""
+        RunProgram(Job(Sub()
+                           temp = Path.Combine(gTempFilePath.Replace("\", "/"), "260101_00001.csv")
+                           File.WriteAllText(temp, "")
+                           gFileFlg = 0
+                           Answers.Enqueue("No")
+                           Forms.frmAppMain.MnuNewTest_Click(Nothing, Nothing)
+                       End Sub),
                    Job(Sub()
-                           afterNewTest = Forms.frmAppMain.Visible
+                           afterNewTest = Forms.frmAppMain.Visible AndAlso Not File.Exists(temp)
                            Answers.Enqueue("No")
                            Forms.frmAppMain.MnuExit_Click(Nothing, Nothing)
                        End Sub))
         Assert.True(afterNewTest)
         Assert.Equal(2, Driver.Shown.FindAll(Function(s) s.Contains("exit the program")).Count)
+        Assert.Contains(Driver.Shown, Function(s) s.Contains("unsaved data"))
     End Sub
 
     ' The condition-file menu items reach LoadSetting/SaveSetting, which ask with a file dialog.
