@@ -22,30 +22,32 @@ Friend Class FrmCommandCheck
     Dim lTimeOut As Short
 
     ''' <summary>
-    ''' Records one command at slot lCmdNo, then advances lCmdNo. It returns 0 when CmdInput gives
-    ''' an empty status and 1 otherwise.
+    ''' Advances lCmdNo, then records one command at that slot, so entries run from 1 to lCmdNo. It
+    ''' returns 0 when CmdInput gives 0 and 1 otherwise.
     ''' </summary>
     Private Function SetCommand(ByVal lcc As Short, Optional ByVal lRet As String = "") As Short
         Dim lCnt As Short
         Dim i As Integer
+        Dim lSts As Short
 
         SetCommand = 0
+        lCmdNo = lCmdNo + 1
         i = lCmdNo
         lCmd(i).iCmdNo = lcc
         lCmd(i).sWrightData = lRet
 
-        lCmd(i).sStatus = CmdInput(lCmd(i).iCmdNo, lCmd(i).sReadData, lTimeOut, lCmd(i).sWrightData)
+        lSts = CmdInput(lCmd(i).iCmdNo, lCmd(i).sReadData, lTimeOut, lCmd(i).sWrightData)
+        lCmd(i).sStatus = lSts
         ' This is copied after the call, so sCmd holds whatever sWrightData contains once CmdInput
         ' has returned.
         lCmd(i).sCmd = lCmd(i).sWrightData
 
-        ' An empty status from CmdInput counts as success and is stored as "OK".
-        If (lCmd(i).sStatus = "") Then
+        ' A status of 0 from CmdInput counts as success and is stored as "OK".
+        If (lSts = 0) Then
             lCmd(i).sStatus = "OK"
         Else
             SetCommand = 1
         End If
-        lCmdNo = lCmdNo + 1
 
     End Function
 
@@ -305,7 +307,7 @@ Friend Class FrmCommandCheck
         List1.Items.Add("Setting Data Read Test -------------------------")
 
         ' When lCmdNo is 0 the loop is skipped and ll stays 0, so only the blank line is added.
-        For i = 0 To lCmdNo - 1
+        For i = 1 To lCmdNo
             ll = DispCmdData(List1, lDflg, i)
         Next i
 
@@ -330,7 +332,7 @@ Friend Class FrmCommandCheck
         fp = FreeFile()
         ' The path is relative to the current directory. Output mode replaces any existing file.
         FileOpen(fp, ".\StandSetting.csv", OpenMode.Output)
-        For i = 0 To lCmdNo - 1
+        For i = 1 To lCmdNo
             ii = i
             ' WriteLine writes comma-separated fields with strings quoted. The status is not
             ' saved.

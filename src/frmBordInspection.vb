@@ -32,17 +32,17 @@ Friend Partial Class frmBordInspection
         'OutputIOのチェック（全てOn)をInputIOがチェックする。
         Dim wOutStat As Byte
         Dim wInStat As Byte
-        Dim lRtn As String
+        Dim lRtn As Short
 
         wInStat = lChNo
         TextOut("Output " & VB6.Format(Hex(wInStat), "00H"), " -> ")
-        ' Each stage runs only if the previous call returned an empty string; the first error text
-        ' is printed once at the end.
+        ' Each stage runs only if the previous call returned 0; the first error code is printed
+        ' once at the end.
         lRtn = LANLALIN1SetOutputIO(lVal.TimeOut, wInStat)
-        If lRtn = "" Then
+        If lRtn = 0 Then
             '出力
             lRtn = LANLALIN1GetOutputIO(lVal.TimeOut, wOutStat)  'タイムアウトは読出し時に
-            If lRtn = "" Then
+            If lRtn = 0 Then
                 ' Flag 0 ANDs the read-back with the written pattern, so the check passes when
                 ' every expected bit is on, whatever the other bits are. Any other flag ORs them,
                 ' so it passes only when no bit outside the pattern is on. Example: written 04H,
@@ -62,7 +62,7 @@ Friend Partial Class frmBordInspection
                 '入力
                 TextOut(": Input " & VB6.Format(Hex(wInStat), "00H"), " -> ")
                 lRtn = LANLALIN1GetInputIO(lVal.TimeOut, wOutStat)  'タイムアウトは読出し時に
-                If lRtn = "" Then
+                If lRtn = 0 Then
                     If lFlg = 0 Then
                         wOutStat = wOutStat And wInStat
                     Else
@@ -77,7 +77,7 @@ Friend Partial Class frmBordInspection
                 End If
             End If
         End If
-        If lRtn <> "" Then TextOut(lRtn, vbCrLf)
+        If lRtn <> 0 Then TextOut(lRtn, vbCrLf)
     End Sub
 
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
@@ -163,13 +163,13 @@ Friend Partial Class frmBordInspection
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
         'PassWord設定
-        Dim stw As String = ""
+        Dim stw As Short
         Dim rtn As String = ""
         TextOut("Password Setting...", "")
         TextOut(LANLALIN1Base.StandVal.PassWord, "->")
         TextOut(Text2.Text, "")
         stw = LANLALIN1SetPassWord(lVal.TimeOut, Text2.Text)
-        If stw = "" Then
+        If stw = 0 Then
             stw = LANLALIN1GetPassWord(lVal.TimeOut, rtn)
             TextOut(rtn, "")
             If Text2.Text = rtn Then
@@ -178,7 +178,7 @@ Friend Partial Class frmBordInspection
                 TextOut("....Setting NG", vbCrLf)
             End If
         End If
-        If stw <> "" Then TextOut(stw, vbCrLf)
+        If stw <> 0 Then TextOut(stw, vbCrLf)
     End Sub
 
     Private Sub Command7_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command7.Click
@@ -188,7 +188,7 @@ Friend Partial Class frmBordInspection
         TextOut(LANLALIN1Base.ModelName, "->")
         TextOut(Text3.Text, "")
         rtn = LANLALIN1SetModelName(lVal.TimeOut, Text3.Text)
-        If rtn = "" Then
+        If rtn = 0 Then
             LANLALIN1GetModelName(lVal.TimeOut, rtn)
             ' Trim lets the comparison ignore leading or trailing spaces in the name that is read
             ' back.
@@ -205,12 +205,12 @@ Friend Partial Class frmBordInspection
     Private Sub Command9_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command9.Click
         '機器No.設定 00H(NoMatter)
         Dim byt As Byte
-        Dim rtn As String
+        Dim rtn As Short
         TextOut("Stand no. Setting...", "")
         TextOut(LANLALIN1Base.StandNo, "->")
         TextOut(Text4.Text, "")
         rtn = LANLALIN1SetStandNo(lVal.TimeOut, Text4.Text)
-        If rtn = "" Then
+        If rtn = 0 Then
             LANLALIN1GetStandNo(lVal.TimeOut, byt)
             ' CDbl raises an error if Text4 is empty or not numeric; "01" compares equal to a
             ' read-back byte of 1.
@@ -244,9 +244,9 @@ Friend Partial Class frmBordInspection
         frmAppMain.LocalValueSet2()
         'ゲージ設定内容の表示
         GageInfoDispText(Text1)
-        Dim stw As String
+        Dim stw As Short
         stw = LANLALIN1GetPassWord(lVal.TimeOut, "")
-        If stw = "" Then
+        If stw = 0 Then
             TextOut("Current Password ....", LANLALIN1Base.StandVal.PassWord)
             Text2.Text = LANLALIN1Base.StandVal.PassWord
         Else
@@ -295,7 +295,7 @@ Friend Partial Class frmBordInspection
                 Case DefFZKey
                     'ManualFZカット
                     lstr = LANLALIN1ForceZeroKey(lVal.TimeOut)
-                    If lstr <> "" Then
+                    If lstr <> 0 Then
                         'エラー等のメッセージを表示する。
                         SetMessage(CStr(Err.Number), 0, "log")
                     End If
@@ -304,7 +304,7 @@ Friend Partial Class frmBordInspection
                 Case DefXZKey
                     'ManualXZカット
                     lstr = LANLALIN1DisplZeroKey(lVal.TimeOut)
-                    If lstr <> "" Then
+                    If lstr <> 0 Then
                         'エラー等のメッセージを表示する。
                         SetMessage(CStr(Err.Number), 0, "log")
                     End If
@@ -313,14 +313,14 @@ Friend Partial Class frmBordInspection
                 Case DefAutoUpKey
                     'AutoUpKey押下
                     lstr = LANLALIN1CursolUpKey(lVal.TimeOut)
-                    If lstr <> "" Then
+                    If lstr <> 0 Then
                         'エラー等のメッセージを表示する。
                         SetMessage(CStr(Err.Number), 0, "log")
                     End If
                     frmAppMain.JobFlgSet(0)
                 Case DefAutoDownKey
                     lstr = LANLALIN1CursolDownKey(lVal.TimeOut)
-                    If lstr <> "" Then
+                    If lstr <> 0 Then
                         'エラー等のメッセージを表示する。
                         SetMessage(CStr(Err.Number), 0, "log")
                     End If
@@ -328,7 +328,7 @@ Friend Partial Class frmBordInspection
                 Case DefStopKey
                     'TestStopキー押下
                     lstr = LANLALIN1TestStopKey(lVal.TimeOut)
-                    If lstr <> "" Then
+                    If lstr <> 0 Then
                         'エラー等のメッセージを表示する。
                         SetMessage(CStr(Err.Number), 0, "log")
                     End If
