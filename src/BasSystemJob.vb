@@ -513,6 +513,7 @@ Module BasSystemJob
         '小数点桁数の初期化
         lVal.DisplItem(1).cDecimalPont = 2
         lVal.ForceItem(1).cDecimalPont = 1
+        lVal.ForceItem(1).cMultipl1 = 1
         lVal.TimeItem(1).cDecimalPont = 3
         gTmpSpeedItem(0).cDecimalPont = 1
         gTmpSpeedItem(0).cMaxValue = 300    'V807
