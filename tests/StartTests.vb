@@ -1,5 +1,5 @@
 Public Class StartTests
-    ' Exit asks and ends the program only on Yes; a job that changes screens (New test) leaves it
+    ' Exit (the close box here, then the menu) asks and ends the program only on Yes; a job that changes screens (New test) leaves it
     ' running (frmAppMain.MainMenuJob's DefrmAppMainExit / DefDone rule). New test offers to save
     ' unsaved test files, then deletes Temp\*.csv (TempFolderCheck).
     <Fact>
@@ -16,7 +16,7 @@ Public Class StartTests
                    Job(Sub()
                            afterNewTest = Forms.frmAppMain.Visible AndAlso Not File.Exists(temp)
                            Answers.Enqueue("No")
-                           Forms.frmAppMain.MnuExit_Click(Nothing, Nothing)
+                           Forms.frmAppMain.Close()
                        End Sub))
         Assert.True(afterNewTest)
         Assert.Equal(2, Driver.Shown.FindAll(Function(s) s.Contains("exit the program")).Count)
