@@ -78,9 +78,9 @@ Friend Module Driver
     End Function
 
     ''' <summary>
-    ''' Starts the program as BaselMain.Main does, on the UI thread. Each step is tried on every tick (with message boxes
-    ''' answered first) until it returns True; after the last step the main window is closed with
-    ''' the Exit job, answered Yes.
+    ''' Starts the program as BaselMain.Main does, on the UI thread. Each step is tried on every
+    ''' tick inside a tab job's loop (with message boxes answered first) until it returns True;
+    ''' after the last step the main window is closed with the Exit job, answered Yes.
     ''' </summary>
     Public Sub RunProgram(ByVal ParamArray steps() As Func(Of Boolean))
         Shown.Clear()
@@ -90,7 +90,7 @@ Friend Module Driver
                  Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
                  AddHandler tm.Tick, Sub()
                                          tm.Stop()
-                                         If Not AnswerMessageBox() AndAlso lJobFlg = 0 AndAlso (Now - started).TotalSeconds < 150 Then
+                                         If Not AnswerMessageBox() AndAlso lJobFlg = 0 AndAlso InTabJob() AndAlso (Now - started).TotalSeconds < 150 Then
                                              If i < steps.Length Then
                                                  If steps(i)() Then i += 1
                                              ElseIf Application.OpenForms.OfType(Of frmAppMain).Any() Then
@@ -102,7 +102,9 @@ Friend Module Driver
                                          tm.Start()
                                      End Sub
                  tm.Start()
-                 ' BaselMain.Main without its last step, ProguramEndJob, which ends the process.
+                 ' BaselMain.Main without its last step, ProguramEndJob, which ends the process; a new
+                 ' frmMSComm, as in a new process, so no reply left over by an earlier run is read.
+                 Forms.frmMSComm = Nothing
                  GetType(BaselMain).GetMethod("MainInitJob", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, Nothing)
                  lVal.GraphS.ReDrawGraphFlg = 1
                  Forms.frmAppMain.Show()
@@ -112,6 +114,15 @@ Friend Module Driver
                  Assert.True(i > steps.Length, "steps done: " & i)
              End Sub)
     End Sub
+
+    ''' <summary>
+    ''' True inside a tab job's own loop and outside any instrument exchange: mainjob clears lJobFlg
+    ''' after its own DoEvents, and a step inside InputDataCR would take another command's reply.
+    ''' </summary>
+    Private Function InTabJob() As Boolean
+        Dim names = New Diagnostics.StackTrace().GetFrames().Select(Function(f) f.GetMethod().Name).ToList()
+        Return names.Any(Function(n) n.EndsWith("TabJob")) AndAlso Not names.Contains("InputDataCR")
+    End Function
 
     ''' <summary>A step that posts a main-menu job once the main loop runs.</summary>
     Public Function Job(ByVal click As Action) As Func(Of Boolean)
