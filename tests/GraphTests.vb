@@ -6,9 +6,9 @@ Imports System.Reflection
 Public Class GraphTests
     Private Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ' Starts the program (Run), or starts it and runs one test with the stand-in (answering Yes to sending the standard
-    ' set) and then plays the steps. Defult_Prj.csv is removed first: under the test runner the
-    ' program saves it with the runner's assembly name, which its own loader rejects (error 321).
+    ' Starts the program (Run), or starts it and runs one test with the stand-in (answering Yes to
+    ' sending the standard set) and then plays the steps. Defult_Prj.csv is removed first, so each
+    ' run starts from the built-in defaults, not from settings another test saved.
     Private Shared Sub Run(ParamArray steps() As Func(Of Boolean))
         File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Defult_Prj.csv"))
         RunProgram(steps)
