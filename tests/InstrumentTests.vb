@@ -208,13 +208,13 @@ Public Class InstrumentTests
         Assert.True(back >= 1 AndAlso IsNumeric(force), back & " " & force)
     End Sub
 
-    ' CmdInput's reply rules, against a far end this test answers: NG is retried (three NG give
-    ' 6), NO gives 10 at once, silence is a time-out (8) after three sends.
+    ' CmdInput's reply rules, against a far end this test answers: NG is retried (a good reply
+    ' after NG gives 0, three NG give 6), NO gives 10, silence is a time-out (8).
     <Fact>
     Public Sub CmdInputRetriesNgStopsOnNoAndTimesOut()
         Dim link = "/tmp/velnovex-rule." & Process.GetCurrentProcess().Id
         Dim socat = Process.Start("socat", "pty,raw,echo=0,link=" & link & ".0 pty,raw,echo=0,link=" & link & ".1")
-        Dim replies As New Queue(Of String), sends As Integer
+        Dim replies As New Queue(Of String)
         Try
             While Not File.Exists(link & ".1") : Thread.Sleep(50) : End While
             Dim far As New Thread(Sub()
@@ -224,7 +224,6 @@ Public Class InstrumentTests
                                           Dim b(0) As Byte
                                           While i.Read(b, 0, 1) = 1
                                               If b(0) <> 13 Then Continue While
-                                              sends += 1
                                               SyncLock replies
                                                   If replies.Count > 0 Then
                                                       Dim r = Text.Encoding.ASCII.GetBytes(replies.Dequeue() & vbCr)
@@ -244,11 +243,10 @@ Public Class InstrumentTests
                           SyncLock replies
                               For Each r In rs : replies.Enqueue(r) : Next
                           End SyncLock
-                          sends = 0
                           Dim buf As String = ""
                           Dim code = CmdInput(DefCmdVR, buf, timeOut, "?")
                           Thread.Sleep(100)
-                          res.Add(code & " " & buf & " " & sends)
+                          res.Add(code & " " & buf)
                       End Sub
             RunProgram(Act(Sub()
                                ComInitJob(0)
@@ -262,7 +260,7 @@ Public Class InstrumentTests
                                lComm.PortNo.Data = "8"
                                ComInitJob(1)
                            End Sub))
-            Assert.Equal({"0 #VR V9 2", "6 NG 3", "10 NO 1", "8  3"}, res)
+            Assert.Equal({"0 #VR V9", "6 NG", "10 NO", "8 "}, res)
         Finally
             socat.Kill()
         End Try

@@ -8,10 +8,18 @@ source "$top/stubs/standins.sh"
 cd "$top/tests/bin/Debug"
 set +e
 # The tests run in their own AppDomain, not shadow-copied, so the program's My.Application.Info
-# names LANLALIN-3001 in this folder (with -noappdomain it would name the runner).
-mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none -xml results.xml "$@"
-rc=$?
-total=$(grep -o 'total="[0-9]*"' results.xml | head -1 | tr -dc 0-9)
-failed=$(grep -o 'failed="[0-9]*"' results.xml | head -1 | tr -dc 0-9)
-echo "$((total - failed)) passed, ${failed:-0} failed"
+# names LANLALIN-3001 in this folder (with -noappdomain it would name the runner). Each program
+# start in a test is a start of the same process: two tests that leave the program's Visual Basic
+# file state unusable for later starts in that process (the maintenance save opens an empty file
+# name; the /init test reads the settings files outside a start) run last, each in its own.
+alone="VELNOVEX.Tests.DialogTests.MaintenanceListsVersionModelAndStandNo VELNOVEX.Tests.FileTests.InitSwitchesRebuildOrLoadTheSettingsFiles"
+xunit() { mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none "$@"; }
+rm -f results*.xml
+if [ $# -gt 0 ]; then xunit -xml results.xml "$@"; rc=$?
+else
+  xunit -xml results.xml $(for m in $alone; do echo -nomethod $m; done); rc=$?
+  for m in $alone; do xunit -xml results.$m.xml -method $m || rc=1; done
+fi
+count() { grep -ho '<assembly [^>]*' results*.xml | grep -o " $1=\"[0-9]*\"" | tr -dc '0-9\n' | awk '{s+=$1} END {print s+0}'; }
+echo "$(( $(count total) - $(count failed) )) passed, $(count failed) failed"
 exit $rc
