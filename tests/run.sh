@@ -9,15 +9,18 @@ cd "$top/tests/bin/Debug"
 set +e
 # The tests run in their own AppDomain, not shadow-copied, so the program's My.Application.Info
 # names LANLALIN-3001 in this folder (with -noappdomain it would name the runner). Each program
-# start in a test is a start of the same process: two tests that leave the program's Visual Basic
-# file state unusable for later starts in that process (the maintenance save opens an empty file
-# name; the /init test reads the settings files outside a start) run last, each in its own.
+# start in a test is a start of the same process, so each test class runs in a process of its
+# own, and two tests that leave the program's Visual Basic file state unusable for later starts
+# (the maintenance save opens an empty file name; the /init test reads the settings files outside
+# a start) run last, each alone.
 alone="VELNOVEX.Tests.DialogTests.MaintenanceListsVersionModelAndStandNo VELNOVEX.Tests.FileTests.InitSwitchesRebuildOrLoadTheSettingsFiles"
 xunit() { mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none "$@"; }
 rm -f results*.xml
 if [ $# -gt 0 ]; then xunit -xml results.xml "$@"; rc=$?
 else
-  xunit -xml results.xml $(for m in $alone; do echo -nomethod $m; done); rc=$?
+  rc=0
+  for f in "$top"/tests/*Tests.vb; do c=VELNOVEX.Tests.$(basename "$f" .vb)
+    xunit -xml results.$c.xml -class $c $(for m in $alone; do echo -nomethod $m; done) || rc=1; done
   for m in $alone; do xunit -xml results.$m.xml -method $m || rc=1; done
 fi
 count() { grep -ho '<assembly [^>]*' results*.xml | grep -o " $1=\"[0-9]*\"" | tr -dc '0-9\n' | awk '{s+=$1} END {print s+0}'; }
