@@ -11,10 +11,11 @@ if [ -z "$DISPLAY" ]; then
   Xvfb $DISPLAY -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 & pids+=($!)
   sleep 1; openbox >/dev/null 2>&1 & pids+=($!)
 fi
-if ! lpstat -r >/dev/null 2>&1; then /usr/sbin/cupsd; sleep 1; fi
-if ! lpstat -v PDF >/dev/null 2>&1; then
-  lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null && lpadmin -d PDF
-fi
+cups_up() { LANG=C lpstat -r 2>/dev/null | grep -q "is running"; }   # lpstat -r exits 0 either way
+cups_up || /usr/sbin/cupsd
+for i in $(seq 100); do cups_up && lpstat -v PDF >/dev/null 2>&1 && break
+  cups_up && lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null; sleep 0.2; done
+lpadmin -d PDF
 tty=/tmp/velnovex-tty.$$
 socat pty,raw,echo=0,link=$tty.0 pty,raw,echo=0,link=$tty.1 & pids+=($!)
 for i in $(seq 50); do [ -e $tty.1 ] && break; sleep 0.1; done
