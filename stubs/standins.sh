@@ -16,6 +16,7 @@ cups_up || /usr/sbin/cupsd
 for i in $(seq 100); do cups_up && lpstat -v PDF >/dev/null 2>&1 && break
   cups_up && lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E 2>/dev/null; sleep 0.2; done
 lpadmin -d PDF
+mkdir -p "$HOME/Desktop"   # Mono's file dialogs fall back to it when their last folder is gone, and stop on an error box if it is missing
 tty=/tmp/velnovex-tty.$$
 socat pty,raw,echo=0,link=$tty.0 pty,raw,echo=0,link=$tty.1 & pids+=($!)
 for i in $(seq 50); do [ -e $tty.1 ] && break; sleep 0.1; done
