@@ -3,8 +3,6 @@
 ' clicks the answers to its message boxes and notes each message shown. Run through tests/run.sh:
 ' in the runner's own AppDomain (never -noappdomain) the program's My.Application.Info names
 ' LANLALIN-3001.exe and its folder, as in a real start.
-Imports System.Collections.Concurrent
-Imports System.Threading
 
 Friend Module Driver
     Private ReadOnly Work As New BlockingCollection(Of Action)

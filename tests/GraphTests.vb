@@ -1,7 +1,5 @@
 ' The test-tab graph after a real run on the instrument stand-in, the Graph menu jobs (print,
 ' copy), the graph-settings tab, the overlay jobs and the Full-spec refusals.
-Imports System.Diagnostics
-Imports System.Reflection
 
 Public Class GraphTests
     Private Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
@@ -29,20 +27,6 @@ Public Class GraphTests
     ' Runs a user action after the current step returns, so a message box it opens is answered.
     Private Shared Sub Later(ByVal a As Action)
         Forms.frmAppMain.BeginInvoke(a)
-    End Sub
-
-    ' Once a modal T is up and active, acts on it and closes it (the driver only answers message
-    ' boxes and file dialogs, and calls no step while a menu job's dialog is open).
-    Private Shared Sub WhenShown(Of T As Form)(ByVal act As Action(Of T))
-        Dim tm As New Timer With {.Interval = 300}
-        AddHandler tm.Tick, Sub()
-                                Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
-                                If f Is Nothing OrElse Not f.Modal OrElse Form.ActiveForm IsNot f Then Return
-                                tm.Dispose()
-                                act(f)
-                                f.Close()
-                            End Sub
-        tm.Start()
     End Sub
 
     ' Raises a protected On<Event> of a control, as a user's action would.
@@ -191,7 +175,7 @@ Public Class GraphTests
             Job(Sub()
                     printDebug = Forms.frmPrintDebug.Visible
                     Forms.frmPrintDebug.Close()
-                    WhenShown(Of FrmAbout)(Sub(f) about = True)
+                    OnOpen(Of FrmAbout)(Sub(f) about = True)
                     Forms.frmAppMain.MnuVersion_Click(Nothing, Nothing)
                 End Sub))
         Assert.True(printDebug)
@@ -209,7 +193,7 @@ Public Class GraphTests
                         sc.DrawToBitmap(b, New Drawing.Rectangle(0, 0, sc.Width, sc.Height))
                         px = b.GetPixel(392, 90)
                     End Using
-                    WhenShown(Of frmPrinterSelect)(Sub(f) printers.AddRange(f.List1.Items.Cast(Of Object).Select(Function(o) CStr(o))))
+                    OnOpen(Of frmPrinterSelect)(Sub(f) printers.AddRange(f.List1.Items.Cast(Of Object).Select(Function(o) CStr(o))))
                     Using sel As New frmPrinterSelect
                         sel.ShowDialog()
                     End Using

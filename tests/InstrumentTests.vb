@@ -1,6 +1,5 @@
 ' Instrument jobs against the stand-in on the pty: start-up status, amp panel, test run, stop,
 ' conditions tab, online/offline; and CmdInput's reply rules against a far end the test plays.
-Imports System.Threading
 
 Friend Module InstrumentSteps
     ' The program's DoEvents inside a serial exchange also run the test's timers; a step that

@@ -2,11 +2,6 @@
 ' It does real serial I/O: CommPort N is the device path in the environment variable COMPORT<N>, else
 ' /dev/ttyS<N-1>. The device is opened as a file (Mono's SerialPort cannot open a pseudo-terminal) and
 ' set up with stty; a background thread fills the input buffer (bytes as Latin-1 chars).
-Imports System.ComponentModel
-Imports System.Diagnostics
-Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Threading
 
 Namespace MSCommLib
     Public Enum OnCommConstants

@@ -1,7 +1,6 @@
 ' Stand-in for the MSFlexGrid ActiveX control (AxMSFlexGridLib.AxMSFlexGrid and the MSFlexGridLib enums
 ' the program names): a read-only grid that keeps its cells and draws them itself, with fixed rows and
 ' columns, widths in twips, per-cell colours, merged header cells, scroll bars and row/cell selection.
-Imports System.ComponentModel
 
 Namespace MSFlexGridLib
     Public Enum ScrollBarsSettings

@@ -1,6 +1,5 @@
 ' Stand-in for the Common Controls ProgressBar ActiveX control (AxComctlLib.AxProgressBar): Min, Max and
 ' Value as Single, drawn as a sunken bar filled with blocks in proportion to Value.
-Imports System.ComponentModel
 
 Namespace AxComctlLib
 

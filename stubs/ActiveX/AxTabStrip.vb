@@ -2,7 +2,6 @@
 ' by a TabControl without page content, a 1-based Tabs collection (Caption, Selected, Index), SelectedItem
 ' and ClickEvent, raised when the user picks a tab or code selects another one. The tabs are made from
 ' TabCaptions ("|"-separated captions; the form's .resx sets it as "<name>.TabCaptions").
-Imports System.ComponentModel
 
 Namespace AxComctlLib
 

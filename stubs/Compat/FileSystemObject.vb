@@ -1,6 +1,5 @@
 ' Stand-in for Scripting.FileSystemObject (Microsoft Scripting Runtime, scrrun.dll): DeleteFile and
 ' CopyFile done with System.IO. Paths may use "\" and a wildcard in the file name, as on Windows.
-Imports System.IO
 
 Namespace Scripting
 

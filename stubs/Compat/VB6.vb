@@ -1,7 +1,6 @@
 ' Stand-in for Microsoft.VisualBasic.Compatibility.VB6 (the VB6 upgrade support library): the helper
 ' functions, constants and control arrays (ButtonArray, TextBoxArray, ToolStripMenuItemArray) that the
 ' program calls as VB6.X. The printer class of that name is in the PowerPacks stub.
-Imports System.ComponentModel
 
 Namespace Microsoft.VisualBasic.Compatibility.VB6
 

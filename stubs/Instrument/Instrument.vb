@@ -3,12 +3,6 @@
 ' One CR-terminated reply per CR-terminated command; data lines only during a test.
 Option Strict Off
 Option Explicit On
-Imports System.Collections.Generic
-Imports System.Globalization
-Imports System.IO
-Imports System.Text
-Imports System.Threading
-Imports Microsoft.VisualBasic
 
 Module Instrument
     ReadOnly lk As New Object

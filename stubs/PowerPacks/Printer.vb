@@ -1,7 +1,6 @@
 ' Stands in for the Visual Basic Power Packs VB6 printer compatibility library
 ' (Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6 Printer and Printers).
 ' Drawing is kept per page; EndDoc prints the pages through System.Drawing.Printing.PrintDocument.
-Imports System.Drawing.Printing
 
 Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 

@@ -1,7 +1,6 @@
 ' Stands in for the Visual Basic Power Packs line and shape controls
 ' (Microsoft.VisualBasic.PowerPacks ShapeContainer, Shape, LineShape, RectangleShape).
 ' The container is a control docked Fill at the back of its form; it paints its shapes.
-Imports System.Collections.ObjectModel
 
 Namespace Microsoft.VisualBasic.PowerPacks
 
