@@ -109,6 +109,9 @@ Friend Module Driver
                  Forms.frmAppMain.mainjob()
                  If GFlg.CommPortInit >= 1 Then ComInitJob(0)
                  tm.Dispose()
+                 ' What a process end would free: finalizers left over from this run do not run in the next one.
+                 GC.Collect()
+                 GC.WaitForPendingFinalizers()
                  Assert.True(i > steps.Length, "steps done: " & i)
              End Sub)
     End Sub

@@ -171,9 +171,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
         Private ReadOnly items As New SortedDictionary(Of Short, T)
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(Container As IContainer)
             If Container IsNot Nothing Then Container.Add(Me)
         End Sub
@@ -209,9 +206,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         Inherits BaseControlArray(Of Button)
         Public Event Click As EventHandler
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(Container As IContainer)
             MyBase.New(Container)
         End Sub
@@ -228,9 +222,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
         Public Event Leave As EventHandler
         Public Event KeyPress As KeyPressEventHandler
 
-        Public Sub New()
-        End Sub
-
         Public Sub New(Container As IContainer)
             MyBase.New(Container)
         End Sub
@@ -246,9 +237,6 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
     Public Class ToolStripMenuItemArray
         Inherits BaseControlArray(Of ToolStripMenuItem)
         Public Event Click As EventHandler
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(Container As IContainer)
             MyBase.New(Container)
