@@ -121,8 +121,7 @@ Friend Module Driver
     ''' after its own DoEvents, and a step inside InputDataCR would take another command's reply.
     ''' </summary>
     Private Function InTabJob() As Boolean
-        Dim names = New Diagnostics.StackTrace().GetFrames().Select(Function(f) f.GetMethod().Name).ToList()
-        Return names.Any(Function(n) n.EndsWith("TabJob")) AndAlso Not names.Contains("InputDataCR")
+        Return New Diagnostics.StackTrace().GetFrames().Any(Function(f) f.GetMethod().Name.EndsWith("TabJob")) AndAlso Not Busy()
     End Function
 
     ''' <summary>A step that posts a main-menu job once the main loop runs.</summary>
