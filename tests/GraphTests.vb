@@ -68,17 +68,18 @@ Public Class GraphTests
         Assert.True(after > before, before & " -> " & after)
     End Sub
 
-    ' Print graph from the graph popup prints through CUPS: a new PDF appears in ~/PDF.
+    ' Print graph from the graph popup prints through CUPS: a PDF is written in ~/PDF (cups-pdf may
+    ' reuse a name, so a file written since the click counts, not the number of files).
     <Fact>
     Public Sub PrintGraphFromThePopupLeavesAPdf()
-        Dim old = If(Directory.Exists(PdfDir), Directory.GetFiles(PdfDir).Length, 0)
-        Dim t0 As Date
+        Dim t0 As Date = Now
+        Dim written = Function() Directory.Exists(PdfDir) AndAlso Array.Exists(Directory.GetFiles(PdfDir), Function(f) File.GetLastWriteTime(f) >= t0)
         RunAfterTest(Job(Sub()
                              t0 = Now
                              Forms.frmTestMain.PopPrintOut.PerformClick()
                          End Sub),
-                     Function() (Directory.Exists(PdfDir) AndAlso Directory.GetFiles(PdfDir).Length > old) OrElse (Now - t0).TotalSeconds > 40)
-        Assert.True(Directory.GetFiles(PdfDir).Length > old, "no new PDF in " & PdfDir)
+                     Function() written() OrElse (Now - t0).TotalSeconds > 40)
+        Assert.True(written(), "no new PDF in " & PdfDir)
     End Sub
 
     ' Copy graph puts the graph bitmap on the clipboard and says so (message 10). Mono's X11
