@@ -1,9 +1,5 @@
 ' Instrument dialogs: command check, calibration, stand info, maintenance, board inspection.
 Public Class DialogTests
-    Private Shared Function Lines(l As ListBox) As List(Of String)
-        Return l.Items.Cast(Of Object)().Select(Function(x) x.ToString()).ToList()
-    End Function
-
     ' Each command is listed with what was sent, the reply and its verdict (OK for result 0),
     ' and a run of good replies ends without the error banner.
     <Fact>

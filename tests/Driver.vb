@@ -121,7 +121,7 @@ Friend Module Driver
     ''' after its own DoEvents, and a step inside InputDataCR would take another command's reply.
     ''' </summary>
     Private Function InTabJob() As Boolean
-        Return New Diagnostics.StackTrace().GetFrames().Any(Function(f) f.GetMethod().Name.EndsWith("TabJob")) AndAlso Not Busy()
+        Return Within("*TabJob") AndAlso Not Busy()
     End Function
 
     ''' <summary>A step that posts a main-menu job once the main loop runs.</summary>

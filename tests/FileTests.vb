@@ -7,12 +7,6 @@ Public Class FileTests
         Return d
     End Function
 
-    ' A step that starts a test on the stand and waits until it has ended with samples.
-    Private Shared Function RunTest() As Func(Of Boolean)()
-        Return {Job(Sub() Forms.frmTestMain.CmdStartKey.PerformClick()),
-                Function() lVal.NowTesttingFlg = 0 AndAlso gGDatCount > 0}
-    End Function
-
     ' Save condition file writes <name>_prj.csv; Load condition file reads it back into the
     ' conditions tab (the tester changed in between is restored).
     <Fact>

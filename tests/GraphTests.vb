@@ -4,20 +4,10 @@
 Public Class GraphTests
     Private Shared ReadOnly PdfDir As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
 
-    ' Starts the program (Run), or starts it and runs one test with the stand-in (answering Yes to
-    ' sending the standard set) and then plays the steps. Defult_Prj.csv is removed first, so each
-    ' run starts from the built-in defaults, not from settings another test saved.
-    Private Shared Sub Run(ParamArray steps() As Func(Of Boolean))
-        File.Delete(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Defult_Prj.csv"))
-        RunProgram(steps)
-    End Sub
-
+    ' Starts the program from the built-in defaults, runs one test with the stand-in (answering Yes
+    ' to sending the standard set) and then plays the steps.
     Private Shared Sub RunAfterTest(ParamArray steps() As Func(Of Boolean))
-        Dim all As New List(Of Func(Of Boolean)) From {
-            Job(Sub() Forms.frmTestMain.CmdStartKey.PerformClick()),
-            Function() lVal.NowTesttingFlg = 0 AndAlso gGDatCount > 0}
-        all.AddRange(steps)
-        Run(all.ToArray())
+        RunFromDefaults(RunTest().Concat(steps).ToArray())
     End Sub
 
     Private Shared Function Xdo(ByVal args As String) As Process
@@ -27,11 +17,6 @@ Public Class GraphTests
     ' Runs a user action after the current step returns, so a message box it opens is answered.
     Private Shared Sub Later(ByVal a As Action)
         Forms.frmAppMain.BeginInvoke(a)
-    End Sub
-
-    ' Raises a protected On<Event> of a control, as a user's action would.
-    Private Shared Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
 
     ' Issue 7: the right-arrow key, read through GetAsyncKeyState by the test tab's KeyScanJob,
@@ -138,7 +123,7 @@ Public Class GraphTests
     <Fact>
     Public Sub OverlayJobsWithNoOverlaysLeaveTheEmptyGrid()
         Dim rows As Integer
-        Run(Job(Sub() Forms.frmAppMain.MnuChangeColor_Click(Nothing, Nothing)),
+        RunFromDefaults(Job(Sub() Forms.frmAppMain.MnuChangeColor_Click(Nothing, Nothing)),
             Job(Sub() Forms.frmAppMain.MnuDeleteLine_Click(Nothing, Nothing)),
             Job(Sub() Forms.frmAppMain.MnuAllDelte_Click(Nothing, Nothing)),
             Job(Sub() rows = Forms.frmGraphSetting.MSFlexGrid1.Rows))
@@ -152,7 +137,7 @@ Public Class GraphTests
     <Fact>
     Public Sub FullSpecJobsAreRefusedWithMessage3()
         Dim n0 As Integer
-        Run(Job(Sub()
+        RunFromDefaults(Job(Sub()
                     n0 = Driver.Shown.Count
                     Forms.frmAppMain.MnuSelectPrinter_Click(Nothing, Nothing)
                 End Sub),
@@ -172,7 +157,7 @@ Public Class GraphTests
     <Fact>
     Public Sub PrintTestAndVersionOpenTheirWindows()
         Dim printDebug, about As Boolean
-        Run(Job(Sub() Forms.frmAppMain.MnuPrintTest_Click(Nothing, Nothing)),
+        RunFromDefaults(Job(Sub() Forms.frmAppMain.MnuPrintTest_Click(Nothing, Nothing)),
             Job(Sub()
                     printDebug = Forms.frmPrintDebug.Visible
                     Forms.frmPrintDebug.Close()
@@ -188,13 +173,13 @@ Public Class GraphTests
     <Fact>
     Public Sub AmpPanelShapesAndPrinterListShow()
         Dim px As Drawing.Color, printers As New List(Of String)
-        Run(Job(Sub()
+        RunFromDefaults(Job(Sub()
                     Dim sc = Forms.frmAmpCondition.ShapeContainer1
                     Using b As New Drawing.Bitmap(sc.Width, sc.Height)
                         sc.DrawToBitmap(b, New Drawing.Rectangle(0, 0, sc.Width, sc.Height))
                         px = b.GetPixel(392, 90)
                     End Using
-                    OnOpen(Of frmPrinterSelect)(Sub(f) printers.AddRange(f.List1.Items.Cast(Of Object).Select(Function(o) CStr(o))))
+                    OnOpen(Of frmPrinterSelect)(Sub(f) printers = Lines(f.List1))
                     Using sel As New frmPrinterSelect
                         sel.ShowDialog()
                     End Using

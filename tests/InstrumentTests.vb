@@ -8,8 +8,9 @@ Friend Module InstrumentSteps
         Return Within("InputDataCR")
     End Function
 
-    Function Within(name As String) As Boolean
-        Return New Diagnostics.StackTrace().GetFrames().Any(Function(f) f.GetMethod()?.Name = name)
+    ' True while a method whose name matches the Like pattern is on the stack.
+    Function Within(pattern As String) As Boolean
+        Return New Diagnostics.StackTrace().GetFrames().Any(Function(f) f.GetMethod()?.Name Like pattern)
     End Function
 
     ' A step run once the main loop (or the named tab loop) is up and no exchange is under way.
@@ -52,9 +53,30 @@ Friend Module InstrumentSteps
         Return r
     End Function
 
+    ' Raises a protected On<Event> of a control, as a user's action would.
+    Sub Raise(ByVal c As Control, ByVal onEvent As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+
     Sub Mouse(b As Control, down As Boolean)
-        GetType(Control).GetMethod(If(down, "OnMouseDown", "OnMouseUp"), Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-            .Invoke(b, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+        Raise(b, If(down, "OnMouseDown", "OnMouseUp"), New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+    End Sub
+
+    Function Lines(l As ListBox) As List(Of String)
+        Return l.Items.Cast(Of Object)().Select(Function(x) x.ToString()).ToList()
+    End Function
+
+    ' Steps that start a test on the stand and wait until it has ended with samples.
+    Function RunTest() As Func(Of Boolean)()
+        Return {Job(Sub() Forms.frmTestMain.CmdStartKey.PerformClick()),
+                Function() lVal.NowTesttingFlg = 0 AndAlso gGDatCount > 0}
+    End Function
+
+    ' RunProgram with Defult_Prj.csv removed first, so the run starts from the built-in
+    ' defaults, not from settings another test saved.
+    Sub RunFromDefaults(ParamArray steps() As Func(Of Boolean))
+        File.Delete(Path.Combine(My.Application.Info.DirectoryPath, "Defult_Prj.csv"))
+        RunProgram(steps)
     End Sub
 End Module
 
@@ -72,7 +94,7 @@ Public Class InstrumentTests
                  tm.Start()
              End Sub)
         RunProgram(Act(Sub() port = GFlg.CommPortInit))
-        Dim items = about.List1.Items.Cast(Of Object)().Select(Function(x) x.ToString()).ToList()
+        Dim items = Lines(about.List1)
         Assert.Contains("Confirm connect of Gage ..... OK", items)
         Assert.Contains("Version of Program .......... V801", items)
         Assert.True(port >= 1)
@@ -114,9 +136,8 @@ Public Class InstrumentTests
     ' stand-in's model (stops at SM4100 = 100 N) and a totals row with that peak.
     <Fact>
     Public Sub TestRunDrawsTheCurveAndAddsATotalsRow()
-        File.Delete(Path.Combine(My.Application.Info.DirectoryPath, "Defult_Prj.csv"))
         Dim n As Integer, peak As Single, cell As String = ""
-        RunProgram(Act(Sub()
+        RunFromDefaults(Act(Sub()
                            Answers.Enqueue("Yes")
                            Forms.frmTestMain.CmdStartKey.PerformClick()
                        End Sub),
@@ -133,9 +154,8 @@ Public Class InstrumentTests
     ' Stop during a test sends #KP: the run ends early with the manual-stop message.
     <Fact>
     Public Sub StopEndsARunningTest()
-        File.Delete(Path.Combine(My.Application.Info.DirectoryPath, "Defult_Prj.csv"))
         Dim peak As Single
-        RunProgram(Act(Sub()
+        RunFromDefaults(Act(Sub()
                            Dim tm As New System.Windows.Forms.Timer With {.Interval = 800}
                            AddHandler tm.Tick, Sub()
                                                    If lVal.NowTesttingFlg = 0 Then Return
