@@ -78,7 +78,7 @@ Friend Module Driver
     ''' <summary>
     ''' Starts the program as BaselMain.Main does, on the UI thread. Each step is tried on every
     ''' tick inside a tab job's loop (with message boxes answered first) until it returns True;
-    ''' after the last step the main window is closed with the Exit job, answered Yes.
+    ''' after the last step, or after 150 s, the main window is closed with the Exit job, answered Yes.
     ''' </summary>
     Public Sub RunProgram(ByVal ParamArray steps() As Func(Of Boolean))
         Shown.Clear()
@@ -88,15 +88,20 @@ Friend Module Driver
                  Dim tm As New System.Windows.Forms.Timer With {.Interval = 100}
                  AddHandler tm.Tick, Sub()
                                          tm.Stop()
-                                         If Not AnswerMessageBox() AndAlso lJobFlg = 0 AndAlso InTabJob() AndAlso (Now - started).TotalSeconds < 150 Then
-                                             If i < steps.Length Then
+                                         Dim ready = Not AnswerMessageBox() AndAlso lJobFlg = 0 AndAlso InTabJob()
+                                         If ready Then
+                                             If i < steps.Length AndAlso (Now - started).TotalSeconds < 150 Then
                                                  If steps(i)() Then i += 1
                                              ElseIf Application.OpenForms.OfType(Of frmAppMain).Any() Then
+                                                 ' After the last step, or steps that ran out of time (the assert then fails).
                                                  Answers.Enqueue("Yes")
                                                  Forms.frmAppMain.MnuExit_Click(Nothing, Nothing)
-                                                 i += 1
+                                                 If i = steps.Length Then i += 1
                                              End If
                                          End If
+                                         ' A tick that fell inside an instrument exchange comes again at the next DoEvents,
+                                         ' so that one falls between exchanges, where the tab job's loop runs.
+                                         tm.Interval = If(ready, 100, 1)
                                          tm.Start()
                                      End Sub
                  tm.Start()
@@ -117,11 +122,18 @@ Friend Module Driver
     End Sub
 
     ''' <summary>
-    ''' True inside a tab job's own loop and outside any instrument exchange: mainjob clears lJobFlg
-    ''' after its own DoEvents, and a step inside InputDataCR would take another command's reply.
+    ''' True when the tick comes from the DoEvents of a tab job's own loop: not from mainjob's, which
+    ''' clears lJobFlg after it, nor from one inside an instrument exchange or a drawing, where a
+    ''' step would take another command's reply or change data in use.
     ''' </summary>
     Private Function InTabJob() As Boolean
-        Return Within("*TabJob") AndAlso Not Busy()
+        Dim names = New Diagnostics.StackTrace().GetFrames().Select(Function(f) f.GetMethod()?.Name).ToList()
+        Dim k = names.IndexOf("DoEvents")
+        If k < 0 Then Return False
+        While k < names.Count - 1 AndAlso names(k) = "DoEvents"
+            k += 1
+        End While
+        Return names(k) Like "*TabJob"
     End Function
 
     ''' <summary>A step that posts a main-menu job once the main loop runs.</summary>
