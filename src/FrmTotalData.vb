@@ -24,9 +24,10 @@ Friend Class frmTotalData
 
 
     ''' <summary>
-    ''' OLE colour values read through ColorTranslator.FromOle. DefCheckCell is for included data
-    ''' rows, DefNoCheckCell for excluded rows and the count columns of summary rows, and
-    ''' DefTotalCell for summary figures.
+    ''' OLE colour values. DefCheckCell is for included data rows, DefNoCheckCell for excluded rows
+    ''' and the count columns of summary rows, and DefTotalCell for summary figures. The first two
+    ''' are OLE system colours, which Mono's FromOle does not map, so cells take the SystemColors
+    ''' they name (Window, ControlDarkDark); DefTotalCell is read through ColorTranslator.FromOle.
     ''' </summary>
     Private Const DefCheckCell As Integer = &H80000005
     Private Const DefNoCheckCell As Integer = &H80000015
@@ -824,9 +825,9 @@ exit_sub:
                             .Col = ColIdx
                             .CellBackColor = System.Drawing.ColorTranslator.FromOle(DefTotalCell)
                             .Col = 9
-                            .CellBackColor = System.Drawing.ColorTranslator.FromOle(DefNoCheckCell)
+                            .CellBackColor = System.Drawing.SystemColors.ControlDarkDark
                             .Col = 10
-                            .CellBackColor = System.Drawing.ColorTranslator.FromOle(DefNoCheckCell)
+                            .CellBackColor = System.Drawing.SystemColors.ControlDarkDark
                         Else
                             .Col = 11
                             ' Each data row is painted whole: column 0 in a fixed colour, and the
@@ -840,9 +841,9 @@ exit_sub:
                             For TextBuff = 0 To 11
                                 .Col = TextBuff
                                 If TextBuff = 0 Then
-                                    .CellBackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+                                    .CellBackColor = System.Drawing.SystemColors.Control
                                 Else
-                                    .CellBackColor = System.Drawing.ColorTranslator.FromOle(CInt(lBackColorCode))
+                                    .CellBackColor = If(CInt(lBackColorCode) = DefCheckCell, System.Drawing.SystemColors.Window, System.Drawing.SystemColors.ControlDarkDark)
                                 End If
 
                             Next

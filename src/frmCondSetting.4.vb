@@ -229,44 +229,44 @@ Partial Friend Class frmCondSetting
         ' The two checks are separate, so keep them in step when changing what debug mode means.
         If GFlg.Debug = False Then
             TxtCH1FullScal.Enabled = False
-            ' Values with the high bit set are OLE system-colour indexes, so locked fields take
-            ' the current Windows scheme colour rather than a fixed one.
-            TxtCH1FullScal.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            ' Locked fields take the scheme's control colour and open ones its window colour, as
+            ' SystemColors: Mono's FromOle does not map the OLE system colours &H8000000F and &H80000005.
+            TxtCH1FullScal.BackColor = System.Drawing.SystemColors.Control
             CmbCH1CellSenc.Enabled = False
-            CmbCH1CellSenc.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            CmbCH1CellSenc.BackColor = System.Drawing.SystemColors.Control
             TxtCH2FullScal.Enabled = False
-            TxtCH2FullScal.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            TxtCH2FullScal.BackColor = System.Drawing.SystemColors.Control
             CmbCH2CellSenc.Enabled = False
-            CmbCH2CellSenc.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            CmbCH2CellSenc.BackColor = System.Drawing.SystemColors.Control
             TxtCH3FullScal.Enabled = False
-            TxtCH3FullScal.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            TxtCH3FullScal.BackColor = System.Drawing.SystemColors.Control
             CmbCH3CellSenc.Enabled = False
-            CmbCH3CellSenc.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            CmbCH3CellSenc.BackColor = System.Drawing.SystemColors.Control
             CmbDisplSorce.Enabled = False
-            CmbDisplSorce.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            CmbDisplSorce.BackColor = System.Drawing.SystemColors.Control
             CmbRiniaSesolt.Enabled = False
-            CmbRiniaSesolt.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            CmbRiniaSesolt.BackColor = System.Drawing.SystemColors.Control
             TxtMaxStrok.Enabled = False
-            TxtMaxStrok.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+            TxtMaxStrok.BackColor = System.Drawing.SystemColors.Control
         Else
             TxtCH1FullScal.Enabled = True
-            TxtCH1FullScal.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            TxtCH1FullScal.BackColor = System.Drawing.SystemColors.Window
             CmbCH1CellSenc.Enabled = True
-            CmbCH1CellSenc.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            CmbCH1CellSenc.BackColor = System.Drawing.SystemColors.Window
             TxtCH2FullScal.Enabled = True
-            TxtCH2FullScal.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            TxtCH2FullScal.BackColor = System.Drawing.SystemColors.Window
             CmbCH2CellSenc.Enabled = True
-            CmbCH2CellSenc.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            CmbCH2CellSenc.BackColor = System.Drawing.SystemColors.Window
             TxtCH3FullScal.Enabled = True
-            TxtCH3FullScal.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            TxtCH3FullScal.BackColor = System.Drawing.SystemColors.Window
             CmbCH3CellSenc.Enabled = True
-            CmbCH3CellSenc.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            CmbCH3CellSenc.BackColor = System.Drawing.SystemColors.Window
             CmbDisplSorce.Enabled = True
-            CmbDisplSorce.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            CmbDisplSorce.BackColor = System.Drawing.SystemColors.Window
             CmbRiniaSesolt.Enabled = True
-            CmbRiniaSesolt.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            CmbRiniaSesolt.BackColor = System.Drawing.SystemColors.Window
             TxtMaxStrok.Enabled = True
-            TxtMaxStrok.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+            TxtMaxStrok.BackColor = System.Drawing.SystemColors.Window
         End If
 
         ' A Short copy of LANLALIN1Base.CellCh taken at init. It does not follow later changes to that
@@ -318,7 +318,7 @@ Partial Friend Class frmCondSetting
         ' Codes 0 to 6 each pick a colour. Code 0 and any unlisted code give the same default.
         Select Case lAtt
             Case 0
-                lObj.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                lObj.BackColor = System.Drawing.SystemColors.Window
             Case 1
                 ' FromWin32 reads the value in blue-green-red order, with the low byte as red.
                 lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&HC0FFFF)
@@ -333,7 +333,7 @@ Partial Friend Class frmCondSetting
             Case 6
                 lObj.BackColor = System.Drawing.ColorTranslator.FromWin32(&HFFFF)
             Case Else
-                lObj.BackColor = System.Drawing.ColorTranslator.FromOle(&H80000005)
+                lObj.BackColor = System.Drawing.SystemColors.Window
         End Select
     End Sub
 End Class

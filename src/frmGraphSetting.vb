@@ -128,10 +128,10 @@ Partial Friend Class frmGraphSetting
     ''' The curve colour is held as a 32-bit Integer, not as a Color.
     ''' </summary>
     Private lLineFColor As Integer 'グラフ曲線色の設定(鉛筆色の設定)
+    Private k As Short, l As Short, m As Short
     ''' <summary>
     ''' The background colour uses the same Integer form as the curve colour.
     ''' </summary>
-    Private k As Short, l As Short, m As Short
     Private lBackColor As Integer 'グラフ背景色の設定
 
 End Class
