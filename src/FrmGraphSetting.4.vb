@@ -10,7 +10,7 @@ Partial Friend Class frmGraphSetting
     ''' Enter moves to this row's displacement box. A KeyAscii of 0 after the check drops the key,
     ''' because Handled stops the text box from getting it.
     ''' </summary>
-    Private Sub TxtStandardForce6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardForce6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardForce6.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardForce6, 0, KeyAscii, 0)
         ' Force6 is the only force box with a KeyPress handler here, so Enter from Force1 to
@@ -22,7 +22,7 @@ Partial Friend Class frmGraphSetting
         End If
     End Sub
 
-    Private Sub TxtStandardDispl1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardDispl1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardDispl1.Enter
         Call clsTextC.TextValSaveSelect(TxtStandardDispl1)
     End Sub
 
@@ -30,7 +30,7 @@ Partial Friend Class frmGraphSetting
     ''' Enter in a displacement box jumps to the next row's force box. Row 6 wraps back to Force1
     ''' (see TxtStandardDispl6).
     ''' </summary>
-    Private Sub TxtStandardDispl1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardDispl1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardDispl1.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardDispl1, 0, KeyAscii, 0)
         If KeyAscii = 13 Then TxtStandardForce2.Focus()
@@ -40,11 +40,11 @@ Partial Friend Class frmGraphSetting
         End If
     End Sub
 
-    Private Sub TxtStandardDispl2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardDispl2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardDispl2.Enter
         Call clsTextC.TextValSaveSelect(TxtStandardDispl2)
     End Sub
 
-    Private Sub TxtStandardDispl2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardDispl2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardDispl2.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardDispl2, 0, KeyAscii, 0)
         If KeyAscii = 13 Then TxtStandardForce3.Focus()
@@ -54,11 +54,11 @@ Partial Friend Class frmGraphSetting
         End If
     End Sub
 
-    Private Sub TxtStandardDispl3_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardDispl3_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardDispl3.Enter
         Call clsTextC.TextValSaveSelect(TxtStandardDispl3)
     End Sub
 
-    Private Sub TxtStandardDispl3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardDispl3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardDispl3.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardDispl3, 0, KeyAscii, 0)
         If KeyAscii = 13 Then TxtStandardForce4.Focus()
@@ -68,11 +68,11 @@ Partial Friend Class frmGraphSetting
         End If
     End Sub
 
-    Private Sub TxtStandardDispl4_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardDispl4_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardDispl4.Enter
         Call clsTextC.TextValSaveSelect(TxtStandardDispl4)
     End Sub
 
-    Private Sub TxtStandardDispl4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardDispl4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardDispl4.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardDispl4, 0, KeyAscii, 0)
         If KeyAscii = 13 Then TxtStandardForce5.Focus()
@@ -82,11 +82,11 @@ Partial Friend Class frmGraphSetting
         End If
     End Sub
 
-    Private Sub TxtStandardDispl5_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardDispl5_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardDispl5.Enter
         Call clsTextC.TextValSaveSelect(TxtStandardDispl5)
     End Sub
 
-    Private Sub TxtStandardDispl5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardDispl5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardDispl5.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardDispl5, 0, KeyAscii, 0)
         If KeyAscii = 13 Then TxtStandardForce6.Focus()
@@ -96,11 +96,11 @@ Partial Friend Class frmGraphSetting
         End If
     End Sub
 
-    Private Sub TxtStandardDispl6_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardDispl6_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardDispl6.Enter
         Call clsTextC.TextValSaveSelect(TxtStandardDispl6)
     End Sub
 
-    Private Sub TxtStandardDispl6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardDispl6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardDispl6.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         Call clsTextC.TextKeyCheck(TxtStandardDispl6, 0, KeyAscii, 0)
         ' Wraps to row 1, so Enter cycles through all twelve boxes.

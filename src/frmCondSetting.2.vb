@@ -30,7 +30,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbLS1Move_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbLS1Move_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbLS1Move.SelectedIndexChanged
         If CmbLS1Move.SelectedIndex <> lVal.LANLALIN(15).StrData Then
             lVal.LANLALIN(15).Status = 0
             AttSet(CmbLS1Move, lVal.LANLALIN(15).Status)
@@ -38,7 +38,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbLS2Move_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbLS2Move_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbLS2Move.SelectedIndexChanged
         If CmbLS2Move.SelectedIndex <> lVal.LANLALIN(16).StrData Then
             lVal.LANLALIN(16).Status = 0
             AttSet(CmbLS2Move, lVal.LANLALIN(16).Status)
@@ -46,7 +46,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbMAvrTime_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbMAvrTime_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbMAvrTime.SelectedIndexChanged
         If CmbMAvrTime.SelectedIndex <> lVal.LANLALIN(17).StrData Then
             lVal.LANLALIN(17).Status = 0
             AttSet(CmbMAvrTime, lVal.LANLALIN(17).Status)
@@ -54,7 +54,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbBreakSence_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbBreakSence_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbBreakSence.SelectedIndexChanged
         If CmbBreakSence.SelectedIndex <> lVal.LANLALIN(18).StrData Then
             lVal.LANLALIN(18).Status = 0
             AttSet(CmbBreakSence, lVal.LANLALIN(18).Status)
@@ -62,7 +62,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbBreakMove_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbBreakMove_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbBreakMove.SelectedIndexChanged
         If CmbBreakMove.SelectedIndex <> lVal.LANLALIN(19).StrData Then
 
             lVal.LANLALIN(19).Status = 0
@@ -71,7 +71,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbCH1CellSenc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbCH1CellSenc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbCH1CellSenc.SelectedIndexChanged
         If CmbCH1CellSenc.SelectedIndex <> lVal.LANLALIN(25).StrData Then
             lVal.LANLALIN(25).Status = 0
             AttSet(CmbCH1CellSenc, lVal.LANLALIN(25).Status)
@@ -79,7 +79,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbCH2CellSenc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbCH2CellSenc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbCH2CellSenc.SelectedIndexChanged
         If CmbCH2CellSenc.SelectedIndex <> lVal.LANLALIN(30).StrData Then
             lVal.LANLALIN(30).Status = 0
             AttSet(CmbCH2CellSenc, lVal.LANLALIN(30).Status)
@@ -87,7 +87,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbCH3CellSenc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbCH3CellSenc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbCH3CellSenc.SelectedIndexChanged
         If CmbCH3CellSenc.SelectedIndex <> lVal.LANLALIN(35).StrData Then
             lVal.LANLALIN(35).Status = 0
             AttSet(CmbCH3CellSenc, lVal.LANLALIN(35).Status)
@@ -95,7 +95,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbDisplSorce_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbDisplSorce_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbDisplSorce.SelectedIndexChanged
         If CmbDisplSorce.SelectedIndex <> lVal.LANLALIN(36).StrData Then
             lVal.LANLALIN(36).Status = 0
             AttSet(CmbDisplSorce, lVal.LANLALIN(36).Status)
@@ -104,7 +104,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbRiniaSesolt_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbRiniaSesolt_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbRiniaSesolt.SelectedIndexChanged
         If CmbRiniaSesolt.SelectedIndex <> lVal.LANLALIN(37).StrData Then
             lVal.LANLALIN(37).Status = 0
             AttSet(CmbRiniaSesolt, lVal.LANLALIN(37).Status)
@@ -112,7 +112,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbSampleRate_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbSampleRate_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbSampleRate.SelectedIndexChanged
         If CmbSampleRate.SelectedIndex <> lVal.LANLALIN(39).StrData Then
             lVal.LANLALIN(39).Status = 0
             AttSet(CmbSampleRate, lVal.LANLALIN(39).Status)
@@ -120,7 +120,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbDispRate_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbDispRate_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbDispRate.SelectedIndexChanged
         If CmbDispRate.SelectedIndex <> lVal.LANLALIN(40).StrData Then
             lVal.LANLALIN(40).Status = 0
             AttSet(CmbDispRate, lVal.LANLALIN(40).Status)
@@ -128,7 +128,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbCH1DAOut_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbCH1DAOut_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbCH1DAOut.SelectedIndexChanged
         If CmbCH1DAOut.SelectedIndex <> lVal.LANLALIN(41).StrData Then
             lVal.LANLALIN(41).Status = 0
             AttSet(CmbCH1DAOut, lVal.LANLALIN(41).Status)
@@ -136,7 +136,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbCH2DAOut_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbCH2DAOut_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbCH2DAOut.SelectedIndexChanged
         If CmbCH2DAOut.SelectedIndex <> lVal.LANLALIN(43).StrData Then
             lVal.LANLALIN(43).Status = 0
             AttSet(CmbCH2DAOut, lVal.LANLALIN(43).Status)
@@ -144,7 +144,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbScrewPitch_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbScrewPitch_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbScrewPitch.SelectedIndexChanged
         If CmbScrewPitch.SelectedIndex <> lVal.LANLALIN(46).StrData Then
             lVal.LANLALIN(46).Status = 0
             AttSet(CmbScrewPitch, lVal.LANLALIN(46).Status)
@@ -152,7 +152,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbGearRatio_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbGearRatio_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbGearRatio.SelectedIndexChanged
         If CmbGearRatio.SelectedIndex <> lVal.LANLALIN(47).StrData Then
             lVal.LANLALIN(47).Status = 0
             AttSet(CmbGearRatio, lVal.LANLALIN(47).Status)
@@ -160,7 +160,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub CmbPulleyRatio_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbPulleyRatio_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbPulleyRatio.SelectedIndexChanged
         If CmbPulleyRatio.SelectedIndex <> lVal.LANLALIN(48).StrData Then
             lVal.LANLALIN(48).Status = 0
             AttSet(CmbPulleyRatio, lVal.LANLALIN(48).Status)
@@ -565,7 +565,7 @@ Partial Friend Class frmCondSetting
 
     End Sub
 
-    Private Sub TxtTestCount_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtTestCount_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtTestCount.TextChanged
         If DFlg = False Then Exit Sub
         clsTextC.fTextBoxNumberCheck(TxtTestCount)
         Dim Ret As Single

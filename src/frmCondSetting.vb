@@ -121,7 +121,7 @@ Partial Friend Class frmCondSetting
         End If
     End Sub
     '復帰選択コンボボックス
-    Private Sub CmbReturnSelect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbReturnSelect_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbReturnSelect.SelectedIndexChanged
         '復帰選択
         If CmbReturnSelect.SelectedIndex <> CDbl(lVal.LANLALIN(4).StrData) Then
             ' Slot 4 holds the return selection, stored as its index in text form, for example "1"

@@ -292,7 +292,7 @@ EndPrc:
         g.DrawLine(PP, 5, 9, 74, 9)
     End Sub
 
-    Private Sub CmbLineStyl_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub CmbLineStyl_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbLineStyl.SelectedIndexChanged
 
 
         If GFlg.FullVersion = 0 Then
@@ -475,11 +475,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtYAScaleMin1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtYAScaleMin1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtYAScaleMin1.Enter
         clsTextC.TextValSaveSelect(TxtYAScaleMin1)
     End Sub
 
-    Private Sub TxtYAScaleMin1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtYAScaleMin1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtYAScaleMin1.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -498,11 +498,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtYAScaleMin2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtYAScaleMin2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtYAScaleMin2.Enter
         clsTextC.TextValSaveSelect(TxtYAScaleMin2)
     End Sub
 
-    Private Sub TxtYAScaleMin2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtYAScaleMin2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtYAScaleMin2.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -521,11 +521,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtYAScaleMax1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtYAScaleMax1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtYAScaleMax1.Enter
         clsTextC.TextValSaveSelect(TxtYAScaleMax1)
     End Sub
 
-    Private Sub TxtYAScaleMax1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtYAScaleMax1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtYAScaleMax1.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -544,11 +544,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtYAScaleMax2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtYAScaleMax2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtYAScaleMax2.Enter
         clsTextC.TextValSaveSelect(TxtYAScaleMax2)
     End Sub
 
-    Private Sub TxtYAScaleMax2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtYAScaleMax2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtYAScaleMax2.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -567,11 +567,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtXAScaleMin1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtXAScaleMin1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtXAScaleMin1.Enter
         clsTextC.TextValSaveSelect(TxtXAScaleMin1)
     End Sub
 
-    Private Sub TxtXAScaleMin1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtXAScaleMin1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtXAScaleMin1.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -590,11 +590,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtXAScaleMin2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtXAScaleMin2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtXAScaleMin2.Enter
         clsTextC.TextValSaveSelect(TxtXAScaleMin2)
     End Sub
 
-    Private Sub TxtXAScaleMin2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtXAScaleMin2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtXAScaleMin2.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -613,11 +613,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtXAScaleMax1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtXAScaleMax1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtXAScaleMax1.Enter
         clsTextC.TextValSaveSelect(TxtXAScaleMax1)
     End Sub
 
-    Private Sub TxtXAScaleMax1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtXAScaleMax1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtXAScaleMax1.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -636,11 +636,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtXAScaleMax2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtXAScaleMax2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtXAScaleMax2.Enter
         clsTextC.TextValSaveSelect(TxtXAScaleMax2)
     End Sub
 
-    Private Sub TxtXAScaleMax2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtXAScaleMax2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtXAScaleMax2.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -757,11 +757,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtStandardForce1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardForce1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardForce1.Enter
         clsTextC.TextValSaveSelect(TxtStandardForce1)
     End Sub
 
-    Private Sub TxtStandardForce1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardForce1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardForce1.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -780,11 +780,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtStandardForce2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardForce2_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardForce2.Enter
         clsTextC.TextValSaveSelect(TxtStandardForce2)
     End Sub
 
-    Private Sub TxtStandardForce2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardForce2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardForce2.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -803,11 +803,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtStandardForce3_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardForce3_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardForce3.Enter
         clsTextC.TextValSaveSelect(TxtStandardForce3)
     End Sub
 
-    Private Sub TxtStandardForce3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardForce3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardForce3.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -826,11 +826,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtStandardForce4_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardForce4_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardForce4.Enter
         clsTextC.TextValSaveSelect(TxtStandardForce4)
     End Sub
 
-    Private Sub TxtStandardForce4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardForce4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardForce4.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -849,11 +849,11 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtStandardForce5_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardForce5_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardForce5.Enter
         clsTextC.TextValSaveSelect(TxtStandardForce5)
     End Sub
 
-    Private Sub TxtStandardForce5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub TxtStandardForce5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtStandardForce5.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 
@@ -873,7 +873,7 @@ EndPrc:
 
     End Sub
 
-    Private Sub TxtStandardForce6_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub TxtStandardForce6_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtStandardForce6.Enter
         clsTextC.TextValSaveSelect(TxtStandardForce6)
     End Sub
 
