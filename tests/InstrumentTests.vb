@@ -172,10 +172,12 @@ Public Class InstrumentTests
     End Sub
 
     ' Conditions tab: Send stores the edited speed in the stand, Receive shows the stand's
-    ' value, and a new load-cell channel is set (#SM7180 on V801) and read back.
+    ' value, another "Return by" entry marks that field "Not sent" in the window colour, and a
+    ' new load-cell channel is set (#SM7180 on V801) and read back.
     <Fact>
     Public Sub ConditionsTabSendsReceivesAndChangesTheCell()
         Dim c As frmCondSetting = Nothing, sent As String = "", shown As String = "", ch As String = "", cellCh As Short
+        Dim received, picked As Short, pickedColor As Drawing.Color
         Const tab As String = "TestConditionTabJob"
         RunProgram(Act(Sub()
                            c = Forms.frmCondSetting
@@ -192,6 +194,10 @@ Public Class InstrumentTests
                        End Sub, tab),
                    Act(Sub()
                            shown = c.TxtTestSpeed.Text
+                           received = lVal.LANLALIN(4).Status
+                           c.CmbReturnSelect.SelectedIndex = (c.CmbReturnSelect.SelectedIndex + 1) Mod 3
+                           picked = lVal.LANLALIN(4).Status
+                           pickedColor = c.CmbReturnSelect.BackColor
                            Ask(DefCmdSM2100, "100.0")
                            c.CmbCellCh.SelectedIndex = 1
                        End Sub, tab),
@@ -203,6 +209,9 @@ Public Class InstrumentTests
                    Act(Sub() Forms.frmDispChange.ChengeTabSelect(1), tab))
         Assert.Equal("#SM2100 120.0", sent)
         Assert.Equal(130, Val(shown))
+        Assert.NotEqual(0S, received)
+        Assert.Equal(0S, picked)
+        Assert.Equal(Drawing.SystemColors.Window.ToArgb(), pickedColor.ToArgb())
         Assert.Equal("#SM7180 1", ch)
         Assert.Equal(1S, cellCh)
     End Sub
