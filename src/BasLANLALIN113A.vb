@@ -1598,9 +1598,9 @@ L0:
         End If
 
         ' The reply is fixed width, with force in the first 7 characters and displacement in the
-        ' last 7, e.g. "+012.34 +005.67". CSng raises an error on text that is not a number.
-        lData.Force = CSng(Trim(Left(strBuf, 7)))
-        lData.Displ = CSng(Trim(Right(strBuf, 7)))
+        ' last 7, e.g. "+012.34 +005.67". Text that is not a number, or an empty buffer, gives 0.
+        lData.Force = CSng(Val(Trim(Left(strBuf, 7))))
+        lData.Displ = CSng(Val(Trim(Right(strBuf, 7))))
 
         LANLALIN1Get7SegDispData = iRet
     End Function
@@ -2190,6 +2190,8 @@ L1:
         If flg = 1 Then
             InitialCommandItem()
             CommandFileMake()
+            LANLALIN1CmdList(DefCmdEWP).strCommand = DefSetPassCmd
+            LANLALIN1CmdList(DefCmdERP).strCommand = DefGetPassCmd
         End If
 
         ' Always DefFileOK. A failed load is handled by the rebuild, not reported.
@@ -2348,7 +2350,7 @@ L1:
         SetCmdValue(LANLALIN1CmdList, RetNo, "#DA2 ", "アナログ出力CH2データ出力")
         SetCmdValue(LANLALIN1CmdList, RetNo, "#RS ", "通信ステータス出力、選択")
         ' Rows 96 and 97 (DefCmdEWP, DefCmdERP) are written as asterisks. InitialLANLALIN1Command puts
-        ' the real commands back after a file load.
+        ' the real commands back in memory after a file load or a rebuild.
         SetCmdValue(LANLALIN1CmdList, RetNo, "********", "パスワード設定")
         SetCmdValue(LANLALIN1CmdList, RetNo, "********", "パスワード取得")
         SetCmdValue(LANLALIN1CmdList, RetNo, "#LD ", "操作パネルLED操作")

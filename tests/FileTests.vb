@@ -130,8 +130,9 @@ Public Class FileTests
                 Assert.True(File.Exists(dir & "/LANLALIN1.cmd"), CStr(mask))
                 Assert.Equal(138, UBound(LANLALIN1CmdList))
                 Assert.Equal("#VR ", LANLALIN1CmdList(6).strCommand)
-                ' Only a load puts the password commands, stored as asterisks, back in memory.
-                Assert.Equal(If(mask And 1, "********", DefSetPassCmd), LANLALIN1CmdList(DefCmdEWP).strCommand)
+                ' The file stores the password commands as asterisks; a load and a rebuild both put
+                ' the real commands in memory.
+                Assert.Equal(DefSetPassCmd, LANLALIN1CmdList(DefCmdEWP).strCommand)
                 ' Any /init bit rewrites system.prm with the defaults instead of reading it.
                 Assert.Equal(If(mask = 0, 9S, 5S), lVal.OfflineCount)
                 Assert.Equal(mask = 0, File.ReadAllText(prm).Contains(",9,"))
