@@ -803,10 +803,10 @@ Err_Exit:
 
         wIndex = ldat(DefCodeNo)
         If 0 < wIndex Then
-            ' NomalMsgCnt is set to zero in BaseInitila, so it tracks the highest code seen from
-            ' the file, not the size filled by InitialMessage. ReDim Preserve keeps the entries up
+            ' The table grows only when a code lies past its upper bound, and NomalMsgCnt then
+            ' records that code. ReDim Preserve keeps the entries up
             ' to the new upper bound.
-            If NomalMsgCnt < wIndex Then
+            If UBound(NomalMsg) < wIndex Then
                 NomalMsgCnt = wIndex
                 ReDim Preserve NomalMsg(NomalMsgCnt)
             End If
@@ -832,7 +832,7 @@ Err_Exit:
 
         wIndex = ldat(DefCodeNo)
         If 0 < wIndex Then
-            If ErrMsgCnt < wIndex Then
+            If UBound(ErrMsg) < wIndex Then
                 ErrMsgCnt = wIndex
                 ReDim Preserve ErrMsg(ErrMsgCnt)
             End If
