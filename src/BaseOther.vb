@@ -314,7 +314,7 @@ Module BaseOther
         ' result always ends with a comma.
         ln = Len(lbuf)
         For xx = 1 To ln
-            BifHex = BifHex & VB6.Format(Hex(Asc(Mid(lbuf, xx, 1))), "00") & ","
+            BifHex = BifHex & Hex(Asc(Mid(lbuf, xx, 1))).PadLeft(2, "0"c) & ","
         Next xx
         lbuf = BifHex
 
@@ -382,7 +382,7 @@ Module BaseOther
 
         dCoef = (10 ^ iDigits)
 
-        ds = (dValue * dCoef) - Fix(dValue * dCoef)
+        ds = (CDec(dValue) * CDec(dCoef)) - Fix(CDec(dValue) * CDec(dCoef))
 
         If ds > 0 Then
             ToRoundUp = (Int(dValue * dCoef) + 1) / dCoef
@@ -523,6 +523,8 @@ Module BasePrintJob
 
         myBrushes = System.Drawing.Brushes.Black
         g.DrawString(lstr, F_Font, myBrushes, CSng(lCx), CSng(lCy))
+        F_Font.Dispose()
+        myPen.Dispose()
 
     End Sub
 
