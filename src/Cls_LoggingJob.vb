@@ -163,6 +163,9 @@ ErrorJOb:
         If FileRead = DefNoErr Then
             FileRead = Err.Number
         End If
+        If Err.Number <> 0 AndAlso FileNo <> 0 Then
+            FileClose(FileNo)
+        End If
     End Function
     Public Function FileSave() As Short
 
@@ -179,14 +182,17 @@ ErrorJOb:
 
         FileNo = FreeFile()
         FileOpen(FileNo, lLogFileName, OpenMode.Output)
-        ' The buffer already ends in CRLF, and PrintLine adds one more line break.
-        PrintLine(FileNo, lLogBuf)
+        ' The buffer already ends in CRLF, so Print writes it without adding another line break.
+        Print(FileNo, lLogBuf)
         FileClose(FileNo)
 
 ErrorJOb:
 
         If FileSave = DefNoErr Then
             FileSave = Err.Number
+        End If
+        If Err.Number <> 0 AndAlso FileNo <> 0 Then
+            FileClose(FileNo)
         End If
     End Function
 
