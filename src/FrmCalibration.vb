@@ -13,9 +13,6 @@ Friend Class FrmCalibration
 		Dim strTmp As String
 		Dim CommonDialog1 As New OpenFileDialog()
 		
-		' This runs before the dialog, so it takes effect even when the dialog is cancelled, while
-		' the grid keeps its old rows.
-		gCal.Initialize()
 		CommonDialog1.Filter = "FTN設定情報ファイル(*.Cal)|*.Cal"
 		
 		On Error GoTo WinErr
@@ -24,6 +21,10 @@ Friend Class FrmCalibration
 		CommonDialog1.Dispose()
 		
 		If strCalFileName = "" Then Exit Sub
+		
+		' This runs only after a file is chosen, so a cancelled dialog leaves the data and the
+		' grid as they were.
+		gCal.Initialize()
 		
 		tFNo = FreeFile()
 		
@@ -46,8 +47,14 @@ Friend Class FrmCalibration
 		Loop 
 		gCal.intCalCount = tJno
 		FileClose(tFNo)
+		Exit Sub
 		
 WinErr: 
+		If tFNo <> 0 Then
+			gCal.intCalCount = tJno
+			FileClose(tFNo)
+		End If
+		Call SetMessage(ErrMsg(DefSystemLoadErr).StrMessage & CStr(Err.Number), ErrMsg(DefSystemLoadErr).CmdAttr1 + ErrMsg(DefSystemLoadErr).CmdAttr2, "")
 	End Sub
 	
 	Private Sub Cmd_Reading_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cmd_Reading.Click
@@ -201,7 +208,7 @@ WinErr:
 				gCal.intCalCount = tJNo
 				FileClose(tFNo)
 			Else
-				lVal.LANLALIN(tI).Status = 5 'VELNOVEX failure.
+				lVal.LANLALIN(LanlalinComNo).Status = 5 'VELNOVEX failure.
 				sCmd_Send = ErrMsg(Err_Renamed).StrMessage & " : " & "Command" & " : " & sCmd_Send
 				Call SetMessage(sCmd_Send, 0, "log")
 				Call Sleep(tWait)
