@@ -357,7 +357,7 @@ Friend Class FrmCommandCheck
     End Sub
 
     Private Sub FrmCommandCheck_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
-        Dim W As Short
+        Dim W As Integer
         ' Leaves 300 twips at the right and 500 at the bottom. If the client area is smaller than
         ' that, the list takes the full size.
         W = VB6.PixelsToTwipsX(Me.ClientRectangle.Width) - 300
