@@ -119,9 +119,9 @@ Partial Friend Class frmMSComm
 
             c_Last = InStr(m_str_pack, cr)
 
-            ' Timeout is tested after the read. A reply completed on the last pass is reported as
-            ' a timeout and stays in m_str_pack.
-            If (timeGetTime - dwTim) >= lTmp Then
+            ' Timeout is tested after the read. A reply completed on the last pass is still
+            ' returned.
+            If c_Last <= 0 AndAlso (timeGetTime - dwTim) >= lTmp Then
                 InputDataCR = LANLALIN_RSTOUTERR
                 Exit Do
             End If
@@ -338,7 +338,7 @@ InputDataCRErr:
                     str_Renamed = Strings.Left(str_Renamed, wLf - 1) + Mid(str_Renamed, wLf + 1)
                 End If
             Else
-                str_Renamed = ""
+                str_Renamed = Strings.Left(str_Renamed, wLf - 1)
             End If
         End If
     End Sub
@@ -360,7 +360,7 @@ InputDataCRErr:
                     str_Renamed = Strings.Left(str_Renamed, wLf - 1) + Mid(str_Renamed, wLf + 1)
                 End If
             Else
-                str_Renamed = ""
+                str_Renamed = Strings.Left(str_Renamed, wLf - 1)
             End If
             CheckEOF = True
         End If
