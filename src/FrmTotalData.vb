@@ -564,11 +564,18 @@ exit_sub:
                     .Visible = True
                 End With
 check_error:
+                LoadResult = Err.Number
                 'ファイルをクローズする
                 FileClose(iFileNumb)
-                ' The colours take lVal.TestCount + 1 as the last data row, not the number of
-                ' records read.
-                Call TotalResultSetBackColor(lVal.TestCount + 1)
+                If MSFlexGrid1.FixedRows = 0 Then
+                    ' A read that stops partway leaves an empty grid with only the header rows.
+                    Call InitGrid()
+                    MSFlexGrid1.Visible = True
+                Else
+                    ' The colours take lVal.TestCount + 1 as the last data row, not the number of
+                    ' records read.
+                    Call TotalResultSetBackColor(lVal.TestCount + 1)
+                End If
             End If
         Else
             ' A missing or unselected file leaves an empty grid with only the header rows.
@@ -619,6 +626,7 @@ exit_sub:
         g.DrawRectangle(p, 20, 20, 260, 170)
         '/* 項目線を描く */
         g.DrawLine(p, 20, 32, 280, 32)
+        p.Dispose()
     End Sub
     '------------------------------
     '再集計ボタン
@@ -734,16 +742,20 @@ exit_sub:
                                 lDokauValue1 = lDokauValue1 + System.Math.Pow(CDbl(.get_TextMatrix(RowIdx, ColIdx)) - lAvgValue, 2)
                             End If
                         Next
-                        ' A zero spread (a single row or identical values) or a zero mean shows 0
-                        ' for both figures. This keeps the division by the mean from running with
-                        ' zero.
-                        If lDokauValue1 <> 0 And lAvgValue <> 0 Then
+                        ' A zero spread (a single row or identical values) shows 0 for both
+                        ' figures, and a zero mean shows 0 for the variation. This keeps the
+                        ' division by the mean from running with zero.
+                        If lDokauValue1 <> 0 Then
                             ' This is the population standard deviation, dividing by the count
                             ' rather than count − 1. For 10 and 12: mean 11, squared deviations 1
                             ' + 1 = 2, 2 / 2 = 1, deviation 1.000, variation 1 / 11 × 100 = 9.09
                             ' %.
                             lDokauValue1 = System.Math.Sqrt(lDokauValue1 / (lSetCount))
-                            lDokauValue2 = lDokauValue1 / lAvgValue * 100
+                            If lAvgValue <> 0 Then
+                                lDokauValue2 = lDokauValue1 / lAvgValue * 100
+                            Else
+                                lDokauValue2 = 0
+                            End If
                         Else
                             lDokauValue1 = 0
                             lDokauValue2 = 0
@@ -776,6 +788,10 @@ exit_sub:
             If .Rows > .FixedRows Then
                 StartRow = .Row
                 EndRow = .RowSel
+                If StartRow > EndRow Then
+                    StartRow = .RowSel
+                    EndRow = .Row
+                End If
                 ' Capping at the last data row keeps the summary rows from ever carrying an
                 ' exclude mark.
                 If EndRow > lVal.TestCount + 1 Then
