@@ -289,7 +289,7 @@ Public Class clsGraph
                         g.DrawLine(pn_S, CSng(dblWorkY), 0, CSng(dblWorkY), CSng(-dblScaleHeight)) 'マングラフスケール
                         ' For -100..0 with step 20 the labels from the right edge read 0, -20,
                         ' ..., -100; for 100..0 the direction is -1 and they read 0, 20, ..., 100.
-                        dblWorkOrginX = CDec((sngMaxX - (sngGradStep * intN)) * tg.intXScaleDir)
+                        dblWorkOrginX = CDec(sngMaxX - (sngGradStep * intN * tg.intXScaleDir))
                         If dblWorkOrginX <> 0 Then
                             g.DrawString(Format(dblWorkOrginX, BaseVariable.lVal.DisplItem(0).cFormat), fnt, br, CSng(dblWorkY - 20 + intULX), 0 + intULY)
                         Else
@@ -473,7 +473,7 @@ Public Class clsGraph
                 If bolDraw AndAlso dblWorkY >= 0 AndAlso dblWorkY <= dblScaleHeight Then
                     '１ミクロン当たりの数値
                     g.DrawLine(pn_S, 0, CSng(-dblWorkY), CSng(dblScaleWidth), CSng(-dblWorkY)) 'マングラフスケール
-                    dblWorkOrginY = CDec((sngMaxY - (sngGradStep * intN)) * tg.intYScaleDir)
+                    dblWorkOrginY = CDec(sngMaxY - (sngGradStep * intN * tg.intYScaleDir))
                     If dblWorkOrginY <> 0 Then
                         g.DrawString(Format(dblWorkOrginY, BaseVariable.lVal.ForceItem(0).cFormat), fnt, br, CSng(0 - 40 + intULX), CSng(-(dblWorkY + 7) + intULY))
                     Else
@@ -506,6 +506,7 @@ Public Class clsGraph
         pn_S3.Dispose()
         pn_S2.Dispose()
         pn_S.Dispose()
+        fnt.Dispose()
 
     End Sub
 
@@ -652,10 +653,10 @@ mit:
         '上
         sngYb = (sngYPickup - tg.sngYScaleOrg) * tg.sngYPixel * tg.intYScaleDir
         ' A point outside the scale draws neither the mark nor its number.
-        If sngYb < 0 Or sngYb > tg.intScaleHeight Then Exit Sub
+        If sngYb < 0 Or sngYb > tg.intScaleHeight Then GoTo mit
         '左 
         sngXb = (sngXPickup - tg.sngXScaleOrg) * tg.sngXPixel * tg.intXScaleDir
-        If sngXb < 0 Or sngXb > tg.intScaleWidth Then Exit Sub
+        If sngXb < 0 Or sngXb > tg.intScaleWidth Then GoTo mit
 
         ' Two diagonals 10 pixels across form an X centred on the point.
         g.DrawLine(pn_P, CSng(sngXb - 5), CSng(-sngYb - 5), CSng(sngXb + 5), CSng(-sngYb + 5))
@@ -664,8 +665,10 @@ mit:
         '番号記入
         g.DrawString(Format(intNumber, "000"), f, b, CSng(sngXb), CSng(-sngYb)) ',f Font object 
 
+mit:
         'pn_P Dispose
         pn_P.Dispose()
+        f.Dispose()
     End Sub
 #End Region
 
@@ -718,6 +721,7 @@ mit:
         End Try
 mit:
         pn_P.Dispose()
+        slb.Dispose()
     End Sub
 
 #End Region
