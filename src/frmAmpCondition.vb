@@ -35,6 +35,7 @@ Friend Class frmAmpCondition
     Private lSpeedSelect As Short ''モーター速度セレクト
     Private lDispStatusCounter As Short ''ステータスblink設定用カウンタ
     Private bolInchingStop As Boolean ''インチングストップ時のタイミング用
+    Private bolStatusRedraw As Boolean ''オフライン表示後の再描画用
 
     'Key入力によるインチング 2012/5/7
     Public Function RealtimeDispJob() As Short
@@ -251,9 +252,9 @@ Friend Class frmAmpCondition
 		' first status or condition of 0 draws nothing.
 		Static LastStatus As Byte
 		Static LastCondition As Byte
-		Dim lMode As Short
+		Static lMode As Short
 		
-		If LastStatus = lSts Then
+		If LastStatus = lSts And Not bolStatusRedraw Then
 			
 		Else
 			
@@ -313,8 +314,8 @@ Friend Class frmAmpCondition
 
                 LblSettingModeDisp.ForeColor = ColorTranslator.FromOle(&HFF00)
 
-                ' lMode is set only on a status change. On other calls it stays 0 and the
-                ' condition is drawn as in test mode.
+                ' lMode is set only on a status change. On other calls it keeps the last
+                ' status's mode.
                 lMode = 1
 
             Else '試験中  Grayout
@@ -341,8 +342,9 @@ Friend Class frmAmpCondition
 		End If
 		
 		
-		If LastCondition <> lCond Then
+		If LastCondition <> lCond Or bolStatusRedraw Then
 			LastCondition = lCond
+			bolStatusRedraw = False
 			
 			If lMode = 0 Then ''試験中の場合
 				
@@ -565,7 +567,7 @@ Friend Class frmAmpCondition
             gTimerLoopCounter = lVal.DispTimer
 
 
-            DispStatus(sts_break, sts_nor)
+            If sng = 0 Then DispStatus(sts_break, sts_nor)
 
         Else
             DispStatusOffline()
@@ -614,10 +616,10 @@ Friend Class frmAmpCondition
     End Function
 
     ''' <summary>
-    ''' Greys every lamp and both direction shapes. The cached status inside DispStatus is not
-    ''' reset.
+    ''' Greys every lamp and both direction shapes. DispStatus redraws on its next call.
     ''' </summary>
     Private Sub DispStatusOffline()
+        bolStatusRedraw = True
         stsInchingUp.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
         stsInchingDown.BackColor = ColorTranslator.FromOle(RGB(255, 0, 0))
         LblDispOverLoad.ForeColor = ColorTranslator.FromOle(&H404040)
