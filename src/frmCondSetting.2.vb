@@ -262,13 +262,11 @@ Partial Friend Class frmCondSetting
                 Combo1.Enabled = False
                 Label11.Enabled = False
                 Frame29.Enabled = False
+                Label4.Enabled = True
             Else
                 OptTestType1.Checked = True
                 SetDefMessage(3, "")
             End If
-
-            ' Label4 is enabled on both paths, including when the choice was reverted to type 1.
-            Label4.Enabled = True
         End If
 
     End Sub
@@ -318,15 +316,15 @@ Partial Friend Class frmCondSetting
 
     Private Sub TxtTestTime_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TxtTestTime.TextChanged
         Dim Ret As Short
-        Dim wk As Integer
+        Dim wk As Double
         clsTextC.fTextBoxNumberCheck(TxtTestTime)
         ' Blank text is marked with status 6 before any number is parsed.
         If Trim(TxtTestTime.Text) = "" Then
             Ret = 6
         Else
-            ' The entry is scaled by 1000 before the range test, so 2.5 becomes 2500. Assigning
-            ' the result to an Integer rounds any remaining fraction.
-            wk = Val(TxtTestTime.Text) * 1000
+            ' The entry is scaled by 1000 before the range test, so 2.5 becomes 2500. Any
+            ' remaining fraction is rounded.
+            wk = System.Math.Round(Val(TxtTestTime.Text) * 1000)
             If wk > 2147483647 Or wk < 0 Then
                 Ret = 6
             Else
