@@ -347,6 +347,12 @@ Partial Friend Class frmCondSetting
 	End Sub
 
 	''' <summary>
+	''' The controls inside the frames that SetObjectAttr disabled. Unlocking enables only these,
+	''' so the states that the dialog's own rules set stay as they are.
+	''' </summary>
+	Private lLockedControls As New System.Collections.Generic.List(Of System.Windows.Forms.Control)
+
+	''' <summary>
 	''' Locks or unlocks the dialog's inputs. lFlg = 0 enables everything; any other value enables
 	''' them only while gNowTestCount is 0, so nothing can be edited once a test has started.
 	''' </summary>
@@ -362,9 +368,9 @@ Partial Friend Class frmCondSetting
 		Else
 			lEnFlg = False
 		End If
-		' Me.Controls holds only the form's direct children. Controls placed inside a GroupBox are
-		' not visited by this loop.
-		For Each MySub In Me.Controls
+		' Me.Controls holds only the form's direct children, so the controls placed inside each
+		' GroupBox are gathered as well and visited by this loop.
+		For Each MySub In GetAttrControls(Me)
 			lPWord = lEnFlg
 			'ラベルの時
 			If InStr(MySub.Name, "Label") > 0 Then
@@ -387,8 +393,26 @@ Partial Friend Class frmCondSetting
 				lPWord = True
 			End If
 			' MySub is Object under Option Strict Off, so Name and Enabled are bound at run time.
-			MySub.Enabled = lPWord
+			If MySub.Parent Is Me Then
+				MySub.Enabled = lPWord
+			ElseIf Not lPWord Then
+				If MySub.Enabled Then lLockedControls.Add(MySub)
+				MySub.Enabled = False
+			ElseIf lLockedControls.Remove(MySub) Then
+				MySub.Enabled = True
+			End If
 		Next
 	End Sub
+
+	Private Function GetAttrControls(ByVal lParent As System.Windows.Forms.Control) As System.Collections.Generic.List(Of System.Windows.Forms.Control)
+		Dim lList As New System.Collections.Generic.List(Of System.Windows.Forms.Control)
+		For Each lCtl As System.Windows.Forms.Control In lParent.Controls
+			lList.Add(lCtl)
+			If TypeOf lCtl Is System.Windows.Forms.GroupBox Then
+				lList.AddRange(GetAttrControls(lCtl))
+			End If
+		Next
+		Return lList
+	End Function
 
 End Class
