@@ -225,8 +225,8 @@ Partial Friend Class frmCondSetting
 		AttSet(TxtCH3CalMinus, lVal.LANLALIN(idx).Status)
 		idx = idx + 1
 		
-		lVal.LANLALIN(idx).StrData = CmbCH2CellSenc.SelectedIndex
-		AttSet(CmbCH2CellSenc, lVal.LANLALIN(idx).Status)
+		lVal.LANLALIN(idx).StrData = CmbCH3CellSenc.SelectedIndex
+		AttSet(CmbCH3CellSenc, lVal.LANLALIN(idx).Status)
 		idx = idx + 1
 		
 		lVal.LANLALIN(idx).StrData = CmbDisplSorce.SelectedIndex

@@ -171,13 +171,14 @@ Public Class InstrumentTests
         Assert.True(peak < 90, "peak " & peak)
     End Sub
 
-    ' Conditions tab: Send stores the edited speed in the stand, Receive shows the stand's
-    ' value, another "Return by" entry marks that field "Not sent" in the window colour, and a
-    ' new load-cell channel is set (#SM7180 on V801) and read back.
+    ' Conditions tab: Send stores the edited speed in the stand and takes channel 3's own cell
+    ' sensitivity (not channel 2's), Receive shows the stand's value, another "Return by" entry
+    ' marks that field "Not sent" in the window colour, and a new load-cell channel is set
+    ' (#SM7180 on V801) and read back.
     <Fact>
     Public Sub ConditionsTabSendsReceivesAndChangesTheCell()
         Dim c As frmCondSetting = Nothing, sent As String = "", shown As String = "", ch As String = "", cellCh As Short
-        Dim received, picked As Short, pickedColor As Drawing.Color
+        Dim received, picked As Short, pickedColor As Drawing.Color, ch3Sens As Object = Nothing
         Const tab As String = "TestConditionTabJob"
         RunProgram(Act(Sub()
                            c = Forms.frmCondSetting
@@ -185,10 +186,13 @@ Public Class InstrumentTests
                        End Sub),
                    Act(Sub()
                            c.TxtTestSpeed.Text = "120.0"
+                           c.CmbCH2CellSenc.SelectedIndex = 0
+                           c.CmbCH3CellSenc.SelectedIndex = 2
                            c.CmdSendCondition.PerformClick()
                        End Sub, tab),
                    Act(Sub()
                            sent = Ask(DefCmdSM2100)
+                           ch3Sens = lVal.LANLALIN(35).StrData
                            Ask(DefCmdSM2100, "130.0")
                            c.CmdRecvCondition.PerformClick()
                        End Sub, tab),
@@ -208,6 +212,7 @@ Public Class InstrumentTests
                        End Sub, tab),
                    Act(Sub() Forms.frmDispChange.ChengeTabSelect(1), tab))
         Assert.Equal("#SM2100 120.0", sent)
+        Assert.Equal("2", CStr(ch3Sens))
         Assert.Equal(130, Val(shown))
         Assert.NotEqual(0S, received)
         Assert.Equal(0S, picked)
