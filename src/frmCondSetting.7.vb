@@ -217,6 +217,7 @@ ExitLoop:
         g.DrawLine(penBlack, 20, 50, 190, 50)
         g.DrawLine(penBlack, 20, 65, 190, 65)
         g.DrawLine(penBlack, 20, 113, 190, 113)
+        penBlack.Dispose()
     End Sub
     ''' <summary>
     ''' Returns the key code to accept it or 0 to reject it. Digits and backspace always pass; "."
