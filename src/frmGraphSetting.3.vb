@@ -267,7 +267,9 @@ EndPrc:
         With PictureBox1
             ' A new bitmap the size of the box is made on every call. Resize calls this again so
             ' the preview matches the new size.
+            Dim oldImage As System.Drawing.Image = .Image
             .Image = New System.Drawing.Bitmap(.Size.Width, .Size.Height)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             g = System.Drawing.Graphics.FromImage(.Image)
 
         End With
@@ -290,6 +292,8 @@ EndPrc:
         ' The new bitmap starts transparent, so this back colour shows behind the sample line.
         PictureBox1.BackColor = System.Drawing.ColorTranslator.FromOle(lBackColor)
         g.DrawLine(PP, 5, 9, 74, 9)
+        g.Dispose()
+        PP.Dispose()
     End Sub
 
     Private Sub CmbLineStyl_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmbLineStyl.SelectedIndexChanged
