@@ -362,6 +362,7 @@ ExitSubRoutine: 'エラー以外
         g.DrawRectangle(pen, 20, 20, 170, 260)
         g.DrawLine(pen, 20, 32, 190, 32)
         g.DrawLine(pen, 20, 44, 190, 44)
+        pen.Dispose()
 
     End Sub
 
