@@ -64,10 +64,18 @@ Friend Class frmPrintDebug
 		
 		iLine = 1
 		For iCnt = 1 To iPage
-			Objectname.DrawWidth = 3
+			' Each page is drawn in millimetres on an A4 image at 100 dpi, which then goes to the
+			' printer or into Picture1.
+			Dim PageImage As New System.Drawing.Bitmap(827, 1169)
+			PageImage.SetResolution(100, 100)
+			PrintGraphics = System.Drawing.Graphics.FromImage(PageImage)
+			PrintGraphics.PageUnit = System.Drawing.GraphicsUnit.Millimeter
 			Call BasePrintJob.TitlePrint(PrintGraphics, "Test S.Tanaka", iPage, iCnt, False)
 			Call BasePrintJob.TestCondPrint(PrintGraphics, 0, 0)
+			PrintGraphics.Dispose()
 			If index = 0 Then
+				Objectname.DrawWidth = 3
+				Objectname.PaintPicture(PageImage, 0, 0)
 				' NewPage between pages and EndDoc after the last send the whole report as one
 				' job.
 				If iCnt < iPage Then
@@ -76,8 +84,9 @@ Friend Class frmPrintDebug
 					Objectname.EndDoc()
 				End If
 			Else
+				Picture1.Image = PageImage
 				MsgBox("OK To Next Page", MsgBoxStyle.OkOnly)
-				Objectname.Cls()
+				Picture1.Image = Nothing
 			End If
 		Next iCnt
 	End Sub

@@ -153,18 +153,25 @@ Public Class GraphTests
         Assert.Equal(6, Driver.Shown.Skip(n0).Count(Function(s) s = BaseObjectString.NomalMsg(3).StrMessage))
     End Sub
 
-    ' Print test (debug menu) opens frmPrintDebug; Version shows FrmAbout as a dialog.
+    ' Print test (debug menu) opens frmPrintDebug, whose preview draws a page for a recorded test
+    ' and asks for the next; Version shows FrmAbout as a dialog.
     <Fact>
     Public Sub PrintTestAndVersionOpenTheirWindows()
         Dim printDebug, about As Boolean
         RunFromDefaults(Job(Sub() Forms.frmAppMain.MnuPrintTest_Click(Nothing, Nothing)),
             Job(Sub()
                     printDebug = Forms.frmPrintDebug.Visible
+                    lVal.TestCount = 1
+                    Dim tm As New System.Windows.Forms.Timer With {.Interval = 200}
+                    AddHandler tm.Tick, Sub() If Driver.AnswerMessageBox() Then tm.Stop()
+                    tm.Start()
+                    Forms.frmPrintDebug.Command1(1).PerformClick()
                     Forms.frmPrintDebug.Close()
                     OnOpen(Of FrmAbout)(Sub(f) about = True)
                     Forms.frmAppMain.MnuVersion_Click(Nothing, Nothing)
                 End Sub))
         Assert.True(printDebug)
+        Assert.Contains("OK To Next Page", Driver.Shown)
         Assert.True(about)
     End Sub
 
