@@ -82,6 +82,10 @@ Friend Class frmStandMaintenance
         ' The statuses of the three reads are summed, so the file is written only when the sum is
         ' 0.
         If ErrorStatus = 0 Then 'コマンド応答状態判定
+            Dim dlg As New System.Windows.Forms.SaveFileDialog
+            If dlg.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then lstr = dlg.FileName
+            dlg.Dispose()
+            If lstr = "" Then Exit Sub
             FileNo = FreeFile()
             FileOpen(FileNo, lstr, OpenMode.Binary)
             ' The whole CmdList array is written, all 106 entries including unused ones, not just
@@ -90,6 +94,7 @@ Friend Class frmStandMaintenance
             FileClose(FileNo)
         End If
 ExitErr:
+        If FileNo <> 0 Then FileClose(FileNo)
     End Sub
 
     Private Sub UploadCondition()

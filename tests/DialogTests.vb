@@ -66,12 +66,14 @@ Public Class DialogTests
         Assert.Contains("Full Scale .................. 500.0", info)
     End Sub
 
-    ' Maintenance's Save condition lists the version, model and stand number replies.
+    ' Maintenance's Save condition lists the version, model and stand number replies and saves
+    ' them to the file named in the dialog.
     <Fact>
     Public Sub MaintenanceListsVersionModelAndStandNo()
-        Dim rows As New List(Of String)
+        Dim rows As New List(Of String), saved = "/tmp/velnovex-stand-" & Guid.NewGuid().ToString("N") & ".dat"
         RunProgram(Act(Sub()
                            OnOpen(Of frmStandMaintenance)(Sub(f)
+                                                              Answers.Enqueue(saved)
                                                               f.CmdOpereation(0).PerformClick()
                                                               rows = Lines(f.List1)
                                                           End Sub)
@@ -81,6 +83,7 @@ Public Class DialogTests
         Assert.EndsWith(":#VR V801", rows(0))
         Assert.EndsWith(":#SN STANDIN", rows(1))
         Assert.EndsWith(":#MN 01", rows(2))
+        Assert.True(New FileInfo(saved).Length > 0)
     End Sub
 
     ' Board inspection (/disp BordInspection's form): the I/O loop-back check, D/A zero up,

@@ -10,10 +10,9 @@ set +e
 # The tests run in their own AppDomain, not shadow-copied, so the program's My.Application.Info
 # names LANLALIN-3001 in this folder (with -noappdomain it would name the runner). Each program
 # start in a test is a start of the same process, so each test class runs in a process of its
-# own, and two tests that leave the program's Visual Basic file state unusable for later starts
-# (the maintenance save opens an empty file name; the /init test reads the settings files outside
-# a start) run last, each alone.
-alone="VELNOVEX.Tests.DialogTests.MaintenanceListsVersionModelAndStandNo VELNOVEX.Tests.FileTests.InitSwitchesRebuildOrLoadTheSettingsFiles"
+# own, and the test that leaves the program's Visual Basic file state unusable for later starts
+# (the /init test reads the settings files outside a start) runs last, alone.
+alone="VELNOVEX.Tests.FileTests.InitSwitchesRebuildOrLoadTheSettingsFiles"
 xunit() { mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none "$@"; }
 rm -f results*.xml
 if [ $# -gt 0 ]; then xunit -xml results.xml "$@"; rc=$?
