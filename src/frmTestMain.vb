@@ -259,6 +259,7 @@ Friend Class frmTestMain
             SetGraphVal(g, 0, -2, lVal.GraphS.ReDrawGraphFlg)
 
             lRet = TestSampleStart(g, gGDatCount)
+            g.Dispose()
             If lRet <> 0 Then
                 ' Setting the counter to its end value makes this pass the last. SetDefMessage
                 ' then asks whether to keep the interrupted run, and Yes keeps it like a normal
@@ -627,8 +628,8 @@ Friend Class frmTestMain
 
                     'ディスプレイをセット
                     lRBuf = "&H" & Microsoft.VisualBasic.Right(lRBuf, 6) & "00"
-                    lRes = CLng(lRBuf) And &HFFFFFFFF
-                    lRes = lRes / 255
+                    lRes = CInt((CLng(lRBuf) << 32) >> 32)
+                    lRes = lRes / 256
                     ' Counts become length through ScrewPitch / EncoderPulse. With ScrewPitch 5
                     ' and EncoderPulse 1000, a count of 100 gives 0.5.
                     gGraph(lCont).Displ = LANLALIN1Base.StandVal.ScrewPitch * lRes / LANLALIN1Base.StandVal.EncoderPulse
@@ -837,8 +838,8 @@ Err_Rtn:
 
                     'ディスプレイをセット
                     lRBuf = "&H" & Microsoft.VisualBasic.Right(lRBuf, 6) & "00"
-                    lRes = CLng(lRBuf) And &HFFFFFFFF
-                    lRes = lRes / 255
+                    lRes = CInt((CLng(lRBuf) << 32) >> 32)
+                    lRes = lRes / 256
                     gGraph(lCont).Displ = LANLALIN1Base.StandVal.ScrewPitch * lRes / LANLALIN1Base.StandVal.EncoderPulse
                     lData(0) = gGraph(lCont).Displ
 
@@ -978,8 +979,8 @@ Err_Rtn:
 
                     'ディスプレイをセット
                     lRBuf = "&H" & Microsoft.VisualBasic.Right(lRBuf, 6) & "00"
-                    lRes = CLng(lRBuf) And &HFFFFFFFF
-                    lRes = lRes / 255
+                    lRes = CInt((CLng(lRBuf) << 32) >> 32)
+                    lRes = lRes / 256
                     gGraph(lCont).Displ = LANLALIN1Base.StandVal.ScrewPitch * lRes / LANLALIN1Base.StandVal.EncoderPulse
                     lData(0) = gGraph(lCont).Displ
 
@@ -1134,19 +1135,18 @@ Err_Rtn:
 
                     'ディスプレイをセット
                     lRBuf = "&H" & Microsoft.VisualBasic.Right(lRBuf, 6) & "00"
-                    lRes = CLng(lRBuf) And &HFFFFFFFF
-                    lRes = lRes / 255
+                    lRes = CInt((CLng(lRBuf) << 32) >> 32)
+                    lRes = lRes / 256
                     gGraph(lCont).Displ = LANLALIN1Base.StandVal.ScrewPitch * lRes / LANLALIN1Base.StandVal.EncoderPulse
                     lData(0) = gGraph(lCont).Displ
 
                     'タイムをセット
                     gGraph(lCont).Times = lCont * (lVal.OutPutRate)
+                    lData(2) = gGraph(lCont).Times
 
                     'アンプ条件表示
                     frmAmpCondition.SetDataDisp(lData)
 
-
-                    lData(2) = gGraph(lCont).Times
 
                     'データナンバー更新
                     lCont = lCont + 1

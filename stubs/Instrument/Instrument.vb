@@ -331,12 +331,12 @@ Module Instrument
     End Sub
 
     ' FFFF = 16-bit AD count from the selected cell's Zero/PlusFS/MinusFS and FS;
-    ' DDDDDD = encoder count pre-scaled by 255/256 (the program divides by 255 after *256).
+    ' DDDDDD = encoder count, 24-bit two's complement.
     Function Enc(fv As Double, dv As Double) As String
         Dim c = Ch(), z = Hx(c & "1")
         Dim raw = z + Math.Abs(fv) / FS() * (Hx(c & If(fv >= 0, "2", "3")) - z)
-        Dim n = Math.Round(dv * V("#SM8141") / Pitch() * 255 / 256)
+        Dim n = Math.Round(dv * V("#SM8141") / Pitch())
         Return CInt(Math.Max(0, Math.Min(65535, Math.Round(raw)))).ToString("X4") &
-            CInt(Math.Max(0, Math.Min(&H7FFFFF, n))).ToString("X6")
+            (CInt(Math.Max(-&H800000, Math.Min(&H7FFFFF, n))) And &HFFFFFF).ToString("X6")
     End Function
 End Module
