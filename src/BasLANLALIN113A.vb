@@ -1735,7 +1735,7 @@ L0:
 
         strBuf = ""
         ' Hex gives the value without padding, e.g. 200 gives "C8".
-        lsCmd = VB6.Format(Hex(lDout), "00") 'Data out is hex
+        lsCmd = Hex(lDout).PadLeft(2, "0"c) 'Data out is hex
         iRet = CmdInput(DefCmdDO, strBuf, TimeOut, lsCmd)
 
         If iRet = DefFileOK Then
@@ -1789,7 +1789,7 @@ L0:
 
         strBuf = ""
         ' Sent as hex text, e.g. 1661 gives "67D".
-        lsCmd = VB6.Format(Hex(lDout), "000")
+        lsCmd = Hex(lDout).PadLeft(3, "0"c)
         iRet = CmdInput(DefCmdDA1, strBuf, TimeOut, lsCmd)
 
         If iRet = DefFileOK Then
@@ -1836,7 +1836,7 @@ L0:
         Dim iRet As Short
 
         strBuf = ""
-        lsCmd = VB6.Format(Hex(lDout), "000")
+        lsCmd = Hex(lDout).PadLeft(3, "0"c)
         iRet = CmdInput(DefCmdDA2, strBuf, TimeOut, lsCmd)
 
         If iRet = DefFileOK Then

@@ -35,7 +35,7 @@ Friend Partial Class frmBordInspection
         Dim lRtn As Short
 
         wInStat = lChNo
-        TextOut("Output " & VB6.Format(Hex(wInStat), "00H"), " -> ")
+        TextOut("Output " & Hex(wInStat).PadLeft(2, "0"c) & "H", " -> ")
         ' Each stage runs only if the previous call returned 0; the first error code is printed
         ' once at the end.
         lRtn = LANLALIN1SetOutputIO(lVal.TimeOut, wInStat)
@@ -52,7 +52,7 @@ Friend Partial Class frmBordInspection
                 Else
                     wOutStat = wOutStat Or wInStat
                 End If
-                TextOut(VB6.Format(Hex(wOutStat), "00H"), "")
+                TextOut(Hex(wOutStat).PadLeft(2, "0"c) & "H", "")
                 If wInStat = wOutStat Then
                     TextOut(" OK", "")
                     wInStat = wOutStat
@@ -60,7 +60,7 @@ Friend Partial Class frmBordInspection
                     TextOut(" NG", "")
                 End If
                 '入力
-                TextOut(": Input " & VB6.Format(Hex(wInStat), "00H"), " -> ")
+                TextOut(": Input " & Hex(wInStat).PadLeft(2, "0"c) & "H", " -> ")
                 lRtn = LANLALIN1GetInputIO(lVal.TimeOut, wOutStat)  'タイムアウトは読出し時に
                 If lRtn = 0 Then
                     If lFlg = 0 Then
@@ -68,7 +68,7 @@ Friend Partial Class frmBordInspection
                     Else
                         wOutStat = wOutStat Or wInStat
                     End If
-                    TextOut(VB6.Format(Hex(wOutStat), "00H"), "")
+                    TextOut(Hex(wOutStat).PadLeft(2, "0"c) & "H", "")
                     If wInStat = wOutStat Then
                         TextOut(" OK", vbCrLf)
                     Else
