@@ -19,7 +19,7 @@ Public Class GraphTests
         Forms.frmAppMain.BeginInvoke(a)
     End Sub
 
-    ' Issue 7: the right-arrow key, read through GetAsyncKeyState by the test tab's KeyScanJob,
+    ' The right-arrow key, read through GetAsyncKeyState by the test tab's KeyScanJob,
     ' moves the graph cursor and its sample number.
     <Fact>
     Public Sub RightArrowKeyMovesTheGraphCursor()
@@ -175,7 +175,7 @@ Public Class GraphTests
         Assert.True(about)
     End Sub
 
-    ' Issue 6: the amp panel paints its Power Packs lines, and the printer dialog lists the CUPS
+    ' The amp panel paints its Power Packs lines, and the printer dialog lists the CUPS
     ' printer PDF.
     <Fact>
     Public Sub AmpPanelShapesAndPrinterListShow()
