@@ -170,7 +170,6 @@ Module Instrument
     Function Handle(cmd As String) As String
         Dim t = cmd.Trim()
         If t = "?" Then Return "OK"
-        If t.StartsWith("********") Then Return Pw(t.Substring(8))
         If t.StartsWith("ERP") Or t.StartsWith("EWP") Then Return Pw(t.Substring(3))
         Dim sp = t.IndexOf(" "c)
         Dim w = If(sp < 0, t, t.Substring(0, sp))
