@@ -1972,7 +1972,7 @@ L1:
             LANLALIN1Base.ConnectFlg = 0
 
             '2.2.5   From New Stand LANLALIN1Connectエラー処理
-            strBuf = ErrMsg(35).StrMessage & VB6.Format(Err.Number, "00000") & ")"
+            strBuf = ErrMsg(DefVBSystemErr).StrMessage & VB6.Format(Err.Number, "00000") & ")"
             SetMessage(strBuf)
 
         End If
@@ -2138,11 +2138,11 @@ L1:
             ElseIf ErrNo = DefFileNG Then
                 '
                 'コマンドファイル名がない　2001.06.06
-                realN = ErrMsg(34).StrMessage
+                realN = ErrMsg(DefSystemLoadErr).StrMessage
                 realN &= VB6.Format(cRow, "000") & vbCrLf
                 realN &= lFName
 
-                SetMessage(realN, ErrMsg(34).CmdAttr1 + ErrMsg(34).CmdAttr2)
+                SetMessage(realN, ErrMsg(DefSystemLoadErr).CmdAttr1 + ErrMsg(DefSystemLoadErr).CmdAttr2)
 
                 ' The row number becomes the result, so a failure at row 0 returns 0, the same
                 ' value as DefFileOK.

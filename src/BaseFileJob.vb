@@ -62,7 +62,7 @@ Module BaseFileJob
 				
 				With SaveDlg
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(55).StrMessage & "(*.csv)|*Prj.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgProjctFile).StrMessage & "(*.csv)|*Prj.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					' A cancelled dialog leaves FileName empty. The function then returns 0 and
@@ -81,7 +81,7 @@ Module BaseFileJob
 				With SaveDlg
 					.FileName = "" 'ファイル名
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(58).StrMessage & "(*.csv)|*.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					If .FileName = "" Then
@@ -98,7 +98,7 @@ Module BaseFileJob
 				With SaveDlg
 					.FileName = "" 'ファイル名
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(58).StrMessage & "(*.csv)|*.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					If .FileName = "" Then
@@ -118,7 +118,7 @@ Module BaseFileJob
 				SaveDlg.FileName = "" 'ファイル名
 				Do
 					SaveDlg.Title = lstr 'ダイアログのタイトル
-					SaveDlg.Filter = NomalMsg(58).StrMessage & "(*.csv)|*_Ods*.csv" 'ファイルフィルタ
+					SaveDlg.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*_Ods*.csv" 'ファイルフィルタ
 					SaveDlg.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					' Overwrite prompting is off because the check below is made on the derived
 					' "_Ods.csv" name, not on the name typed in the dialog.
@@ -157,7 +157,7 @@ ReSelect:
 					.InitialDirectory = My.Application.Info.DirectoryPath
 					.CheckFileExists = True
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(58).StrMessage & "(*.csv)|*Prj.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*Prj.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					If .FileName = "" Then
@@ -171,7 +171,7 @@ ReSelect:
 					.InitialDirectory = My.Application.Info.DirectoryPath
 					.CheckFileExists = True
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(58).StrMessage & "(*.csv)|*_Ods*.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*_Ods*.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					
@@ -187,7 +187,7 @@ ReSelect:
 					.CheckFileExists = True
 					.CheckPathExists = True
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(58).StrMessage & "(*.csv)|*Prj.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*Prj.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					
@@ -204,7 +204,7 @@ ReSelect:
 					.CheckFileExists = True
 					.CheckPathExists = True
 					.Title = lstr 'ダイアログのタイトル
-					.Filter = NomalMsg(58).StrMessage & "(*.csv)|*_0*.csv" 'ファイルフィルタ
+					.Filter = NomalMsg(DefMsgCSVFile).StrMessage & "(*.csv)|*_0*.csv" 'ファイルフィルタ
 					.DefaultExt = DefDataFilePattan 'ディフォルトの拡張子
 					.ShowDialog()
 					If .FileName = "" Then
@@ -377,7 +377,7 @@ ErrExit:
 			If sts = DefVbTrue Then 
 				' With sts = 99 the result is whatever SetMessage returns. Otherwise a found file
 				' gives 99 and a missing one gives 0.
-				rtn = SetMessage(NomalMsg(56).StrMessage & vbCrLf & NomalMsg(57).StrMessage, NomalMsg(57).CmdAttr1 + NomalMsg(57).CmdAttr2, "")
+				rtn = SetMessage(NomalMsg(DefMsgOverWrite1).StrMessage & vbCrLf & NomalMsg(DefMsgOverWrite2).StrMessage, NomalMsg(DefMsgOverWrite2).CmdAttr1 + NomalMsg(DefMsgOverWrite2).CmdAttr2, "")
 			Else
 				rtn = DefVbTrue
 			End If

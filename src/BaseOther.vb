@@ -263,7 +263,7 @@ Module BaseOther
         If SetMessage(lstr, 36, "") = vbYes Then
             My.Computer.Clipboard.Clear()
             My.Computer.Clipboard.SetImage(lPic.Image)
-            SetDefMessage(7, vbInformation)
+            SetDefMessage(DefClipbordCopy, vbInformation)
         End If
 
     End Sub

@@ -78,7 +78,7 @@ Module BaselMain
         BaseObjectString.BaseInitila(strFile)
         'ログファイルデーターセットエラーがあったらここに表示
         BaseOther.ProgressBarSet(FrmAbout, "set", Nothing, 6.0#, "")
-        BaseObjectString.SetDefMessage(29, "log")
+        BaseObjectString.SetDefMessage(DefProgramStart, "log")
         BaseObjectString.SetMessage("LanguageFile:" + strFile, 0, "log")
 
         ' Any /init bit makes FileInit >= 1, which saves the log instead of reading it.
@@ -97,9 +97,9 @@ Module BaselMain
         ' matches no startup screen.
         If UBound(System.Diagnostics.Process.GetProcessesByName(
             System.Diagnostics.Process.GetCurrentProcess().ProcessName)) > 0 Then
-            StrErrMessage = NomalMsg(27).StrMessage + StrSep + NomalMsg(28).StrMessage
+            StrErrMessage = NomalMsg(DefPrevInstance1).StrMessage + StrSep + NomalMsg(DefPrevInstance2).StrMessage
             If BaseObjectString.SetMessage(StrErrMessage,
-                NomalMsg(27).CmdAttr1 + NomalMsg(27).CmdAttr2, "") = vbNo Then GFlg.InitDisp = 999
+                NomalMsg(DefPrevInstance1).CmdAttr1 + NomalMsg(DefPrevInstance1).CmdAttr2, "") = vbNo Then GFlg.InitDisp = 999
         End If
         If GFlg.InitDisp <> 999 Then
 
@@ -183,7 +183,7 @@ Module BaselMain
         End If
 
         ' The end message is logged before the save so it reaches the log file.
-        BaseObjectString.SetDefMessage(26, "log")
+        BaseObjectString.SetDefMessage(DefProgramEnd, "log")
 
         LogInitJob(1)
 
@@ -248,20 +248,20 @@ Module BaselMain
         If flg >= 1 Then
             If VELNOVEX.frmMSComm.rs_init(0) = -1 Then
                 GFlg.CommPortInit = 0
-                BaseObjectString.SetDefErrMessage(15, "")
+                BaseObjectString.SetDefErrMessage(DefPortOpenErr, "")
             Else
                 GFlg.CommPortInit = lVal.OfflineCount
 
-                BaseObjectString.SetDefMessage(1, "log")
+                BaseObjectString.SetDefMessage(DefPortOnLine, "log")
             End If
 
         ElseIf flg <= 0 Then
             ' A failed close leaves CommPortInit unchanged.
             If VELNOVEX.frmMSComm.rs_init(1) = -1 Then
-                BaseObjectString.SetDefErrMessage(16, "")
+                BaseObjectString.SetDefErrMessage(DefPortCloseErr, "")
             Else
                 GFlg.CommPortInit = 0
-                BaseObjectString.SetDefMessage(2, "log")
+                BaseObjectString.SetDefMessage(DefPortOffLine, "log")
             End If
         End If
     End Sub
@@ -277,7 +277,7 @@ Module BaselMain
             sRetCode = PULog.FileSave()
 
             If sRetCode <> 0 Then
-                strErrMessage = ErrMsg(14).StrMessage
+                strErrMessage = ErrMsg(DefLogWriteErr).StrMessage
 
                 strErrMessage = strErrMessage & ",ErrorNo.= " & VB6.Format(sRetCode, "000") & ","
                 strErrMessage = strErrMessage & CrLf & PULog.GetRegstFileName
@@ -286,7 +286,7 @@ Module BaselMain
         Else
             sRetCode = PULog.FileRead()
             If sRetCode <> 0 Then
-                strErrMessage = ErrMsg(13).StrMessage
+                strErrMessage = ErrMsg(DefLogReadErr).StrMessage
 
                 strErrMessage = strErrMessage & ",ErrorNo.= " & VB6.Format(sRetCode, "000") & ","
                 strErrMessage = strErrMessage & CrLf & PULog.GetRegstFileName

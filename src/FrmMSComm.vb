@@ -203,7 +203,7 @@ InputDataCRErr:
         ' line is still stored, and the result is always True.
         If gRsWCnt > gRsRCnt And gRsFlg = 1 Then
             'エラーコード設定
-            SetDefErrMessage(5, "")
+            SetDefErrMessage(DefRBufOverFlrow, "")
         End If
 
 

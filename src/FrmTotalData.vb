@@ -140,51 +140,51 @@ exit_sub:
             Me.Font = Microsoft.VisualBasic.Compatibility.VB6.FontChangeSize(Me.Font, .CellFontSize)
             j = 0
             lSetTitleLength = 1.5
-            .set_TextMatrix(0, j, NomalMsg(65).StrMessage) '"Data No."
+            .set_TextMatrix(0, j, NomalMsg(DefMsgOverdrawNo).StrMessage) '"Data No."
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(35).StrMessage) '"Peak Load"
+            .set_TextMatrix(0, j, NomalMsg(DefPPeakBreak).StrMessage) '"Peak Load"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(35).StrMessage) '"Peak Load"
+            .set_TextMatrix(0, j, NomalMsg(DefPPeakBreak).StrMessage) '"Peak Load"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(36).StrMessage) '"Peak Position"
+            .set_TextMatrix(0, j, NomalMsg(DefNPeakAPeak).StrMessage) '"Peak Position"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(36).StrMessage) '"Peak Position"
+            .set_TextMatrix(0, j, NomalMsg(DefNPeakAPeak).StrMessage) '"Peak Position"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(37).StrMessage) '"Trigger Load"
+            .set_TextMatrix(0, j, NomalMsg(DefTriggerPoint).StrMessage) '"Trigger Load"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(37).StrMessage) '"Trigger Load"
+            .set_TextMatrix(0, j, NomalMsg(DefTriggerPoint).StrMessage) '"Trigger Load"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(38).StrMessage) '"Trigger Position"
+            .set_TextMatrix(0, j, NomalMsg(DefReturnPoint).StrMessage) '"Trigger Position"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(38).StrMessage) '"Trigger Position"
+            .set_TextMatrix(0, j, NomalMsg(DefReturnPoint).StrMessage) '"Trigger Position"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(39).StrMessage) '"Return Load"
+            .set_TextMatrix(0, j, NomalMsg(DefTsetCount).StrMessage) '"Return Load"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(39).StrMessage) '"Return Load"
+            .set_TextMatrix(0, j, NomalMsg(DefTsetCount).StrMessage) '"Return Load"
             .set_ColAlignment(j, 7)
 
             j = j + 1
-            .set_TextMatrix(0, j, NomalMsg(81).StrMessage) '"Exclude"
+            .set_TextMatrix(0, j, NomalMsg(DefMsgResultItem).StrMessage) '"Exclude"
             ' Row 1 holds the units: odd columns use the force unit, even columns the displacement
             ' unit, and 9 and 10 the text of frmCondSetting.Label26.
             .set_TextMatrix(1, 1, lVal.ForceItem(0).cUnit)
@@ -284,7 +284,7 @@ exit_sub:
             ' Fewer than three rows means only the two header rows, so there is nothing to save.
             ' The interactive call reports message 24; the silent one just returns.
             If MSFlexGrid1.Rows < 3 Then
-                Call SetDefMessage(24, "")
+                Call SetDefMessage(DefNoRegistData, "")
                 GoTo exit_sub
             End If
 
@@ -292,7 +292,7 @@ exit_sub:
             FileSelect(7, fnm, CmdSaveCSV.Text)
             frmProgressBar.MdiParent = frmAppMain
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = NomalMsg(59).StrMessage
+            frmProgressBar.Label1.Text = NomalMsg(DefMsgSaveList).StrMessage
             frmProgressBar.BringToFront()
             Call ProgressBarSet2("init", 0)
             Call ProgressBarSet2("max", MSFlexGrid1.Rows)
@@ -345,9 +345,9 @@ exit_sub:
                     ' is.
                     If i >= .FixedRows Then
                         If .Text = "" Then
-                            MW1buff = NomalMsg(82).StrMessage
+                            MW1buff = NomalMsg(DefMsgResultMaru).StrMessage
                         Else
-                            MW1buff = NomalMsg(83).StrMessage
+                            MW1buff = NomalMsg(DefMsgResultBatu).StrMessage
                         End If
 
                         WriteLine(iFileNumb, MW1buff)
@@ -412,7 +412,7 @@ exit_sub:
             FileSelect(4, fnm, frmGraphSetting.CmdLoadOverDraw.Text)
             frmProgressBar.MdiParent = frmAppMain
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = NomalMsg(60).StrMessage
+            frmProgressBar.Label1.Text = NomalMsg(DefMsgLoadList).StrMessage
             frmProgressBar.BringToFront()
             Call ProgressBarSet2("init", 0)
             Call ProgressBarSet2("max", MSFlexGrid1.Rows)
@@ -499,10 +499,10 @@ exit_sub:
 
                                         ' Messages 82 and 83 map back to the blank and "*" marks.
                                         ' Any other text leaves the new row's cell empty.
-                                        If csvBuff = NomalMsg(82).StrMessage Then
+                                        If csvBuff = NomalMsg(DefMsgResultMaru).StrMessage Then
                                             .Text = ""
 
-                                        ElseIf csvBuff = NomalMsg(83).StrMessage Then
+                                        ElseIf csvBuff = NomalMsg(DefMsgResultBatu).StrMessage Then
                                             .Text = "*"
                                         End If
 
@@ -512,9 +512,9 @@ exit_sub:
                                     .Col = 11
                                     Input(iFileNumb, csvBuff)
 
-                                    If csvBuff = NomalMsg(82).StrMessage Then
+                                    If csvBuff = NomalMsg(DefMsgResultMaru).StrMessage Then
                                         .Text = ""
-                                    ElseIf csvBuff = NomalMsg(83).StrMessage Then
+                                    ElseIf csvBuff = NomalMsg(DefMsgResultBatu).StrMessage Then
                                         .Text = "*"
                                     End If
 
@@ -588,7 +588,7 @@ check_error:
         End If
         Err.Clear()
         If LoadResult <> 0 Then
-            Call SetMessage(ErrMsg(30).StrMessage & CStr(LoadResult), ErrMsg(30).CmdAttr1 + ErrMsg(30).CmdAttr2, "")
+            Call SetMessage(ErrMsg(DefrmTotalDataLoadErr).StrMessage & CStr(LoadResult), ErrMsg(DefrmTotalDataLoadErr).CmdAttr1 + ErrMsg(DefrmTotalDataLoadErr).CmdAttr2, "")
         End If
 exit_sub:
         Exit Function
@@ -681,12 +681,12 @@ exit_sub:
                 ' fresh ones are appended. This includes any summary rows that an inserted row
                 ' pushed further down.
                 .Rows = lcnt + 1
-                .AddItem(NomalMsg(73).StrMessage) '"Posutive Peak Max "
-                .AddItem(NomalMsg(74).StrMessage) '"Posutive Peak Min "
-                .AddItem(NomalMsg(75).StrMessage) '"Difference       "
-                .AddItem(NomalMsg(76).StrMessage) '"Posutive Peak Avg "
-                .AddItem(NomalMsg(77).StrMessage)
-                .AddItem(NomalMsg(78).StrMessage)
+                .AddItem(NomalMsg(DefMsgResultMax).StrMessage) '"Posutive Peak Max "
+                .AddItem(NomalMsg(DefMsgResultMin).StrMessage) '"Posutive Peak Min "
+                .AddItem(NomalMsg(DefMsgResultDiff).StrMessage) '"Difference       "
+                .AddItem(NomalMsg(DefMsgResultAvr).StrMessage) '"Posutive Peak Avg "
+                .AddItem(NomalMsg(DefMsgResultDiv).StrMessage)
+                .AddItem(NomalMsg(DefMsgResultCvp).StrMessage)
 
                 For ColIdx = 0 + .FixedCols To 8 + .FixedCols - 1
 

@@ -215,7 +215,7 @@ Friend Class frmAmpCondition
 		If lstr = "" Then
 
             LblDispTestCondition.ForeColor = Color.Blue
-            LblDispTestCondition.Text = NomalMsg(61).StrMessage
+            LblDispTestCondition.Text = NomalMsg(DefMsgTestWait).StrMessage
             LblDispTestCondition.Visible = True
 
 		Else
@@ -327,9 +327,9 @@ Friend Class frmAmpCondition
                 lMode = 0
 
                 If (lSts And 8) Then '' 動作中
-                    LblTestModeDisp.Text = NomalMsg(63).StrMessage
+                    LblTestModeDisp.Text = NomalMsg(DefMsgStandTest).StrMessage
                 Else '停止中
-                    LblTestModeDisp.Text = NomalMsg(64).StrMessage
+                    LblTestModeDisp.Text = NomalMsg(DefMsgTestMode).StrMessage
                 End If
             End If
         End If
@@ -552,7 +552,7 @@ Friend Class frmAmpCondition
                 If sng = 1 Then
 
                     GFlg.CommPortInit = 0 '無応答なので、オフラインモードへ
-                    SetDefErrMessage(1, "")
+                    SetDefErrMessage(DefRSBreak, "")
 
                 Else
                     GFlg.CommPortInit = GFlg.CommPortInit - 1

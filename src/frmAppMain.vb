@@ -572,7 +572,7 @@ Friend Class frmAppMain
 
         If Dir(DirStr, FileAttribute.Normal) <> "" Then
             If gFileFlg = 0 Then
-                lsel = SetDefMessage(8, "")
+                lsel = SetDefMessage(DefNoSaveData, "")
                 If lsel = MsgBoxResult.Yes Then
                     Call frmTestMain.SaveTestDataJob()
                 End If
@@ -636,8 +636,8 @@ Friend Class frmAppMain
                     ' keeps the current unit.
                     If gUnitFlgDmy >= 0 Then
                         If lVal.ForceUnitFlg <> gUnitFlgDmy Then
-                            lStr = NomalMsg(79).StrMessage & VB.vbCrLf & NomalMsg(80).StrMessage
-                            lSel = SetMessage(lStr, NomalMsg(80).CmdAttr1 + NomalMsg(80).CmdAttr2)
+                            lStr = NomalMsg(DefMsgChangeUnit1).StrMessage & VB.vbCrLf & NomalMsg(DefMsgChangeUnit2).StrMessage
+                            lSel = SetMessage(lStr, NomalMsg(DefMsgChangeUnit2).CmdAttr1 + NomalMsg(DefMsgChangeUnit2).CmdAttr2)
 
                             If lSel = VB.vbYes Then
                                 lVal.ForceUnitFlg = gUnitFlgDmy
@@ -908,7 +908,7 @@ Friend Class frmAppMain
         If gGDatCount = 0 Then
             DataNoCheck = 1
 
-            Call SetDefMessage(11, "")
+            Call SetDefMessage(DefNoData, "")
 
         End If
     End Function

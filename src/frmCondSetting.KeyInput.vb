@@ -194,21 +194,21 @@ Partial Friend Class frmCondSetting
 		' changing only this value.
 		KeySt = 50
 		'テストコンデイション
-		lRow = SetPrintOut(gP, NomalMsg(44).StrMessage, 24, 0, 20, KeySt)     'テストコンデイション
+		lRow = SetPrintOut(gP, NomalMsg(DefStatusStr).StrMessage, 24, 0, 20, KeySt)     'テストコンデイション
 		lRow = SetPrintOut(gP, frmTestMain.Label6.Text, 24, 0, 20, KeySt + 3)
 		' Numeric values use 12 with the 1 flag, while captions use 24 with 0. The same pairing is
 		' kept on every row.
 		lRow = SetPrintOut(gP, lVal.TestCount, 12, 1, 20 + 38, KeySt + 3)
 		lRow = SetPrintOut(gP, Label26.Text, 12, 0, 20 + 57, KeySt + 3)
-		lRow = SetPrintOut(gP, NomalMsg(45).StrMessage, 24, 0, 20, KeySt + 6)
+		lRow = SetPrintOut(gP, NomalMsg(DefOutPutReat).StrMessage, 24, 0, 20, KeySt + 6)
 		lRow = SetPrintOut(gP, lVal.OutPutRate, 12, 1, 20 + 38, KeySt + 6)
 		lRow = SetPrintOut(gP, lVal.TimeItem(0).cUnit, 12, 0, 20 + 57, KeySt + 6)
-		lRow = SetPrintOut(gP, NomalMsg(46).StrMessage, 24, 0, 20, KeySt + 9)
-		lRow = SetPrintOut(gP, NomalMsg(70).StrMessage, 12, 0, 20 + 38, KeySt + 9)
+		lRow = SetPrintOut(gP, NomalMsg(DefTestUnit).StrMessage, 24, 0, 20, KeySt + 9)
+		lRow = SetPrintOut(gP, NomalMsg(DefMsgDisplItem).StrMessage, 12, 0, 20 + 38, KeySt + 9)
 		lRow = SetPrintOut(gP, lVal.DisplItem(0).cUnit, 12, 0, 20 + 57, KeySt + 9)
 		' A blank caption makes this row a continuation of the row above.
 		lRow = SetPrintOut(gP, " ", 24, 0, 20, KeySt + 12)
-		lRow = SetPrintOut(gP, NomalMsg(69).StrMessage, 12, 0, 20 + 38, KeySt + 12)
+		lRow = SetPrintOut(gP, NomalMsg(DefMsgForceItem).StrMessage, 12, 0, 20 + 38, KeySt + 12)
 		lRow = SetPrintOut(gP, lVal.ForceItem(0).cUnit, 12, 0, 20 + 57, KeySt + 12)
 
 
@@ -217,7 +217,7 @@ Partial Friend Class frmCondSetting
 		lRow = SetPrintOut(gP, Frame10.Text, 24, 0, 20, KeySt + 18)
 		lRow = SetPrintOut(gP, lVal.LANLALIN(20).StrData, 12, 1, 20 + 38, KeySt + 18)
 
-		lRow = SetPrintOut(gP, NomalMsg(47).StrMessage, 24, 0, 20, KeySt + 21)
+		lRow = SetPrintOut(gP, NomalMsg(DefLoadCellFS).StrMessage, 24, 0, 20, KeySt + 21)
 		lRow = SetPrintOut(gP, lVal.UnitFullScal, 12, 1, 20 + 38, KeySt + 21)
 		lRow = SetPrintOut(gP, lVal.ForceItem(0).cUnit, 12, 0, 20 + 57, KeySt + 21)
 
@@ -276,7 +276,7 @@ Partial Friend Class frmCondSetting
 		lRow = SetPrintOut(gP, Label13.Text, 24, 0, 20, KeySt + 42)
 		lRow = SetPrintOut(gP, mojiretu, 12, 0, 20 + 38, KeySt + 42)
 
-		lRow = SetPrintOut(gP, NomalMsg(48).StrMessage, 24, 0, 20, KeySt + 45)
+		lRow = SetPrintOut(gP, NomalMsg(DefCompForce).StrMessage, 24, 0, 20, KeySt + 45)
 		lRow = SetPrintOut(gP, TxtCompForceValue.Text, 12, 1, 20 + 38, KeySt + 45)
 		lRow = SetPrintOut(gP, lVal.ForceItem(0).cUnit, 12, 0, 20 + 57, KeySt + 45)
 
@@ -294,7 +294,7 @@ Partial Friend Class frmCondSetting
 		lRow = SetPrintOut(gP, Label22.Text, 24, 0, 20 + 76, KeySt + 45)
 		lRow = SetPrintOut(gP, mojiretu, 12, 0, 20 + 114, KeySt + 45)
 
-		lRow = SetPrintOut(gP, NomalMsg(49).StrMessage, 24, 0, 20, KeySt + 48)
+		lRow = SetPrintOut(gP, NomalMsg(DefCompDispl).StrMessage, 24, 0, 20, KeySt + 48)
 		lRow = SetPrintOut(gP, TxtCompDispValue.Text, 12, 1, 20 + 38, KeySt + 48)
 		lRow = SetPrintOut(gP, lVal.DisplItem(0).cUnit, 12, 0, 20 + 57, KeySt + 48)
 
@@ -325,13 +325,13 @@ Partial Friend Class frmCondSetting
 				mojiretu = Trim(VB6.GetItemString(CmbTriggerSorce, 2))
 		End Select
 
-		lRow = SetPrintOut(gP, NomalMsg(50).StrMessage, 24, 0, 20, KeySt + 54)
+		lRow = SetPrintOut(gP, NomalMsg(DefTrggerSorce).StrMessage, 24, 0, 20, KeySt + 54)
 		lRow = SetPrintOut(gP, mojiretu, 12, 0, 20 + 38, KeySt + 54)
-		lRow = SetPrintOut(gP, NomalMsg(51).StrMessage, 24, 0, 20, KeySt + 57)
+		lRow = SetPrintOut(gP, NomalMsg(DefTrggerForce).StrMessage, 24, 0, 20, KeySt + 57)
 		lRow = SetPrintOut(gP, TxtTriggerForce.Text, 12, 1, 20 + 38, KeySt + 57)
 		lRow = SetPrintOut(gP, lVal.ForceItem(0).cUnit, 12, 0, 20 + 57, KeySt + 57)
 
-		lRow = SetPrintOut(gP, NomalMsg(52).StrMessage, 24, 0, 20, KeySt + 60)
+		lRow = SetPrintOut(gP, NomalMsg(DefTrggerDispl).StrMessage, 24, 0, 20, KeySt + 60)
 		lRow = SetPrintOut(gP, TxtTriggerDispl.Text, 12, 1, 20 + 38, KeySt + 60)
 		lRow = SetPrintOut(gP, lVal.DisplItem(0).cUnit, 12, 0, 20 + 57, KeySt + 60)
 

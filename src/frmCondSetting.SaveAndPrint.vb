@@ -48,7 +48,7 @@ Partial Friend Class frmCondSetting
             frmProgressBar.MdiParent = frmAppMain
 			'UPGRADE_WARNING: ｵﾌﾞｼﾞｪｸﾄ frmProgressBar. ｸﾗｽの既定のﾌﾟﾛﾊﾟﾃｨを明示的に設定する必要がある場合があります。 詳細については、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"' をクリックしてください。
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = NomalMsg(43).StrMessage
+            frmProgressBar.Label1.Text = NomalMsg(DefMsgSaveCond).StrMessage
             frmProgressBar.BringToFront()
 			ProgressBarSet2("init", 0)
 			' Max 120 matches the 120 stand commands written below, one step each.
@@ -183,9 +183,9 @@ ExitLoop:
         If lVal.TestType = 0 Then
             Select Case lVal.StandControl
                 Case 0
-                    strData = Trim(NomalMsg(54).StrMessage)
+                    strData = Trim(NomalMsg(DefChkNo).StrMessage)
                 Case 1
-                    strData = Trim(NomalMsg(53).StrMessage)
+                    strData = Trim(NomalMsg(DefChkYes).StrMessage)
             End Select
             lRtn = SetPrintOut(g, ChkStandControl.Text, 24, 0, XOff + 57, YOff + 3)
             lRtn = SetPrintOut(g, strData, 12, 0, XOff + 95, YOff + 3)

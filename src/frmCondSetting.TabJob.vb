@@ -300,7 +300,7 @@ Partial Friend Class frmCondSetting
                         ' not fire when the index is already 0.
                         CmbSettingSelect.SelectedIndex = 0
                         CmbSettingSelect_SelectedIndexChanged(CmbSettingSelect, New System.EventArgs())
-						SetDefErrMessage(17, "")
+						SetDefErrMessage(DefPasswordErr, "")
 					End If
                 Case 88
 
@@ -310,7 +310,7 @@ Partial Friend Class frmCondSetting
                         ' bolMsgFlag is set True after every pass, so a False skips the prompt for
                         ' one pass only.
                         If bolMsgFlag Then
-                            If SetDefMessage(23, "") <> vbYes Then
+                            If SetDefMessage(DefrmDispChangeCellCH, "") <> vbYes Then
                                 GoTo jobsetselcellend
                             End If
                         End If

@@ -17,7 +17,7 @@ Partial Friend Class frmCondSetting
 		ks = 10
 		frmProgressBar.MdiParent = frmAppMain
 		frmProgressBar.Show()
-		frmProgressBar.Label1.Text = NomalMsg(40).StrMessage
+		frmProgressBar.Label1.Text = NomalMsg(DefMsgRecvCond).StrMessage
 		frmProgressBar.BringToFront()
 		Call ProgressBarSet2("init", 0)
 		Call ProgressBarSet2("max", 120)
@@ -149,7 +149,7 @@ Partial Friend Class frmCondSetting
 		ks = 10
 		frmProgressBar.MdiParent = frmAppMain
 		frmProgressBar.Show()
-		frmProgressBar.Label1.Text = NomalMsg(41).StrMessage
+		frmProgressBar.Label1.Text = NomalMsg(DefMsgSendCond).StrMessage
 		frmProgressBar.BringToFront()
 		Call ProgressBarSet2("init", 0)
 		Call ProgressBarSet2("max", 120)
@@ -279,7 +279,7 @@ Partial Friend Class frmCondSetting
 			Call FileSelect(5, Filename, frmAppMain.MnuLoadCondFile.Text)
 			frmProgressBar.MdiParent = frmAppMain
 			frmProgressBar.Show()
-			frmProgressBar.Label1.Text = NomalMsg(42).StrMessage
+			frmProgressBar.Label1.Text = NomalMsg(DefMsgLoadCond).StrMessage
 			frmProgressBar.BringToFront()
 			Call ProgressBarSet2("init", 0)
 			Call ProgressBarSet2("max", 120)
@@ -550,7 +550,7 @@ LoadExit:
 			frmGraphSetting.DispAll()
 		End If
 		' This returns 0 on success, otherwise the error number, which is then shown using
-		' ErrMsg(24).
+		' ErrMsg(DefSettingLoadErr).
 		LoadSetting = Err.Number
 		
 ErrExit: 
@@ -563,7 +563,7 @@ ErrExit:
 		' Err.
 		Err.Clear()
 		If LoadSetting Then
-			SetMessage(ErrMsg(24).StrMessage & LoadSetting, ErrMsg(24).CmdAttr1 + ErrMsg(24).CmdAttr2, "")
+			SetMessage(ErrMsg(DefSettingLoadErr).StrMessage & LoadSetting, ErrMsg(DefSettingLoadErr).CmdAttr1 + ErrMsg(DefSettingLoadErr).CmdAttr2, "")
 		End If
 	End Function
 End Class

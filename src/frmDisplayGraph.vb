@@ -90,6 +90,6 @@ Friend Class frmDisplayGraph
 		My.Computer.Clipboard.Clear()
 		My.Computer.Clipboard.SetImage(PicGraphWindow.Image)
 		
-		Call SetDefMessage(10, "")
+		Call SetDefMessage(DefMsgGraphCopy, "")
 	End Sub
 End Class

@@ -7,7 +7,7 @@ Partial Friend Class frmGraphSetting
 
     ''' <summary>
     ''' Returns 0 on success, otherwise the VB error number that stopped the load. A cancelled
-    ''' picker or a rejected file name also returns 0. Every other failure shows ErrMsg(28) followed
+    ''' picker or a rejected file name also returns 0. Every other failure shows ErrMsg(DefOverDrawLoadErr) followed
     ''' by the number.
     ''' </summary>
     Private Function LoadOverDrawList() As Short
@@ -45,7 +45,7 @@ Partial Friend Class frmGraphSetting
 
             frmProgressBar.MdiParent = frmAppMain
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = NomalMsg(60).StrMessage
+            frmProgressBar.Label1.Text = NomalMsg(DefMsgLoadList).StrMessage
             frmProgressBar.BringToFront()
             ProgressBarSet2("init", 0.0!)
             ProgressBarSet2("max", 10.0!)
@@ -131,7 +131,7 @@ EndPrc:
             Err.Clear()
 
             If LoadOverDrawList <> 0 Then
-                SetMessage(ErrMsg(28).StrMessage & LoadOverDrawList, ErrMsg(28).CmdAttr1 + ErrMsg(28).CmdAttr2, "")
+                SetMessage(ErrMsg(DefOverDrawLoadErr).StrMessage & LoadOverDrawList, ErrMsg(DefOverDrawLoadErr).CmdAttr1 + ErrMsg(DefOverDrawLoadErr).CmdAttr2, "")
             End If
         End With
 

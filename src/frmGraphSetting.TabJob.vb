@@ -318,10 +318,10 @@ Partial Friend Class frmGraphSetting
             ' the header row remains.
             .Cols = 4 : .Rows = 2
             .FixedCols = 1 : .FixedRows = 1
-            .set_TextMatrix(0, 0, NomalMsg(65).StrMessage)
-            .set_TextMatrix(0, 1, NomalMsg(66).StrMessage)
-            .set_TextMatrix(0, 2, NomalMsg(67).StrMessage)
-            .set_TextMatrix(0, 3, NomalMsg(68).StrMessage)
+            .set_TextMatrix(0, 0, NomalMsg(DefMsgOverdrawNo).StrMessage)
+            .set_TextMatrix(0, 1, NomalMsg(DefMsgFilePath).StrMessage)
+            .set_TextMatrix(0, 2, NomalMsg(DefMsgFileName).StrMessage)
+            .set_TextMatrix(0, 3, NomalMsg(DefMsgDrawColor).StrMessage)
             .set_ColWidth(0, 700)
             .set_ColWidth(1, 3000)
             .set_ColWidth(2, 3000)
@@ -399,7 +399,7 @@ Partial Friend Class frmGraphSetting
                     .CellBackColor = ColorTranslator.FromOle(QBColor(m))
                     m = m + 1 : If (m > 14) Then m = 1
                 Else  ' overFlow
-                    Call SetDefErrMessage(26, "")
+                    Call SetDefErrMessage(DefOverDrawMaxErr, "")
                     gOverDrawNo = gOverDrawNo - 1
                     j = k
                 End If
@@ -433,7 +433,7 @@ Partial Friend Class frmGraphSetting
 
                 .MdiParent = frmAppMain
                 .Show()
-                .Label1.Text = NomalMsg(59).StrMessage
+                .Label1.Text = NomalMsg(DefMsgSaveList).StrMessage
                 .BringToFront()
 
                 Call ProgressBarSet2("init", 0)
@@ -479,7 +479,7 @@ SaveOverDrawList_Exit:
             Err.Clear()
 
             If (ErrNumber <> 0) Then 'append Disk Full etc
-                With ErrMsg(27)
+                With ErrMsg(DefOverDrawSaveErr)
                     Call SetMessage(.StrMessage & ErrNumber, CShort(.CmdAttr1 + .CmdAttr2), "")
                 End With
             End If

@@ -21,7 +21,7 @@ Partial Friend Class frmPickupSetJob
             gCursor(gCursorSetNo).Times = gGraph(lno).Times
         Else
             '既に、最大保持本数の「100」に達している。
-            SetDefMessage(25, "")
+            SetDefMessage(DefRegistOver, "")
         End If
         Call FrmPickupSetJob_Activated(Me, New System.EventArgs())
 
@@ -79,27 +79,27 @@ Partial Friend Class frmPickupSetJob
 
             '① No
 
-            .TextMatrix(0, 0) = NomalMsg(65).StrMessage
+            .TextMatrix(0, 0) = NomalMsg(DefMsgOverdrawNo).StrMessage
 
             .set_ColWidth(0, 600)
 
 
             '② Pressure(力)
 
-            .TextMatrix(0, 1) = NomalMsg(69).StrMessage
+            .TextMatrix(0, 1) = NomalMsg(DefMsgForceItem).StrMessage
 
             .set_ColWidth(1, 1100)
 
 
             '③ Stroke(ストローク)
 
-            .TextMatrix(0, 2) = NomalMsg(70).StrMessage
+            .TextMatrix(0, 2) = NomalMsg(DefMsgDisplItem).StrMessage
 
             .set_ColWidth(2, 1100)
 
             '④ Time(時間)
 
-            .TextMatrix(0, 3) = NomalMsg(71).StrMessage
+            .TextMatrix(0, 3) = NomalMsg(DefMsgTimeItem).StrMessage
 
             .set_ColWidth(3, 1100)
 
@@ -166,14 +166,14 @@ Partial Friend Class frmPickupSetJob
         ' the file is written silently to lFnm. An empty list returns 0 without creating a file.
         If lFlg = 0 Then
             If gCursorSetNo = 0 Then
-                SetDefMessage(24, "")
+                SetDefMessage(DefNoRegistData, "")
                 SaveCursorList = RtnSts
                 Exit Function
             Else
                 FileSelect(3, sFlNm, Me.CmdSaveCSV.Text)
                 frmProgressBar.MdiParent = frmAppMain
                 frmProgressBar.Show()
-                frmProgressBar.Label1.Text = NomalMsg(59).StrMessage
+                frmProgressBar.Label1.Text = NomalMsg(DefMsgSaveList).StrMessage
                 Call frmProgressBar.BringToFront()
                 'PickupData Save開始
                 s = 0
@@ -201,7 +201,7 @@ Partial Friend Class frmPickupSetJob
         WriteLine(FNo, ValProguramName, ValProguramVersion)
         WriteLine(FNo, DefCursorListMark)
 
-        WriteLine(FNo, NomalMsg(65).StrMessage, NomalMsg(69).StrMessage, NomalMsg(70).StrMessage, NomalMsg(71).StrMessage)
+        WriteLine(FNo, NomalMsg(DefMsgOverdrawNo).StrMessage, NomalMsg(DefMsgForceItem).StrMessage, NomalMsg(DefMsgDisplItem).StrMessage, NomalMsg(DefMsgTimeItem).StrMessage)
 
         For i = 1 To gCursorSetNo
             iCnt = i
@@ -237,7 +237,7 @@ ExitSubRoutine: 'エラー以外
 
         If RtnSts <> 0 Then
             'ファイル書込がエラー
-            SetMessage(ErrMsg(31).StrMessage & CStr(RtnSts), ErrMsg(31).CmdAttr1 + ErrMsg(31).CmdAttr2, "")
+            SetMessage(ErrMsg(DefPickupSaveErr).StrMessage & CStr(RtnSts), ErrMsg(DefPickupSaveErr).CmdAttr1 + ErrMsg(DefPickupSaveErr).CmdAttr2, "")
         End If
         SaveCursorList = RtnSts
 
@@ -268,7 +268,7 @@ ExitSubRoutine: 'エラー以外
             FileSelect(4, sFlNm, Me.CmdSaveCSV.Text)
             frmProgressBar.MdiParent = frmAppMain
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = NomalMsg(60).StrMessage
+            frmProgressBar.Label1.Text = NomalMsg(DefMsgLoadList).StrMessage
             frmProgressBar.Visible = True
             Call frmProgressBar.BringToFront()
             s = 0
@@ -344,7 +344,7 @@ ExitSubRoutine: 'エラー以外
 
         If RtnSts <> 0 Then
             'ファイル読込がエラー
-            SetMessage(ErrMsg(32).StrMessage & CStr(RtnSts), ErrMsg(32).CmdAttr1 + ErrMsg(32).CmdAttr2, "")
+            SetMessage(ErrMsg(DefPickupLoadErr).StrMessage & CStr(RtnSts), ErrMsg(DefPickupLoadErr).CmdAttr1 + ErrMsg(DefPickupLoadErr).CmdAttr2, "")
         End If
         LoadCursorList = RtnSts
 
@@ -451,7 +451,7 @@ ExitSubRoutine: 'エラー以外
                     y1 = 105
                 End If
 
-                y = SetPrintOut(g, NomalMsg(65).StrMessage, 12, 0, y1, y0)
+                y = SetPrintOut(g, NomalMsg(DefMsgOverdrawNo).StrMessage, 12, 0, y1, y0)
                 y = SetPrintOut(g, lVal.ForceItem(0).cUnit, 12, 0, y1 + 19, y0)
                 y = SetPrintOut(g, lVal.DisplItem(0).cUnit, 12, 0, y1 + 38, y0)
                 y = SetPrintOut(g, lVal.TimeItem(0).cUnit, 12, 0, y1 + 57, y0)

@@ -160,7 +160,7 @@ Friend Class frmTestMain
         ' Any nonzero status means the amplifier is not idle, so no test starts.
         If lWork <> 0 Then
             '計測機が待機中でない場合のエラー表示
-            SetDefMessage(15, "")
+            SetDefMessage(DefNotPTest, "")
             lRet = DefStartError
             TestCheck = lRet
             Exit Function
@@ -172,7 +172,7 @@ Friend Class frmTestMain
             If .CheckSendStatus(3) < gCmdRegistNo AndAlso .CheckSendStatus(4) < 20 Then
                 ' 6 is the Yes answer; only then is the standard condition set and sent before the
                 ' test.
-                If SetDefMessage(12, "") = 6 Then
+                If SetDefMessage(DefSendSetting, "") = 6 Then
                     .SetStandCondition()
                     .SendLANLALINCondition()
                 End If
@@ -185,9 +185,9 @@ Friend Class frmTestMain
             ' and raises the warning. Answering No (7) cancels; any other answer continues.
             MaxTime = CInt(lVal.TestTime / lVal.OutPutRate)
             If MaxTime > 65000 Then
-                lMsg = VELNOVEX.BaseObjectString.NomalMsg(13).StrMessage & CStr(65000) & vbCrLf
-                lMsg = lMsg & VELNOVEX.BaseObjectString.NomalMsg(14).StrMessage
-                lAttr = VELNOVEX.BaseObjectString.NomalMsg(14).CmdAttr1 + VELNOVEX.BaseObjectString.NomalMsg(14).CmdAttr2
+                lMsg = VELNOVEX.BaseObjectString.NomalMsg(DefSampleOver).StrMessage & CStr(65000) & vbCrLf
+                lMsg = lMsg & VELNOVEX.BaseObjectString.NomalMsg(DefTestIt).StrMessage
+                lAttr = VELNOVEX.BaseObjectString.NomalMsg(DefTestIt).CmdAttr1 + VELNOVEX.BaseObjectString.NomalMsg(DefTestIt).CmdAttr2
                 If BaseObjectString.SetMessage(lMsg, lAttr, "") = 7 Then
                     lRet = DefStartError
                 End If
@@ -239,7 +239,7 @@ Friend Class frmTestMain
         If lRet < 0 Then Exit Sub
 
         frmAppMain.SetObjectState(False)        'モード変更禁止
-        frmAmpCondition.DispStatue(VELNOVEX.BaseObjectString.NomalMsg(62).StrMessage, ColorTranslator.ToOle(Color.Red))
+        frmAmpCondition.DispStatue(VELNOVEX.BaseObjectString.NomalMsg(DefMsgNowTest).StrMessage, ColorTranslator.ToOle(Color.Red))
 
         ' While this is 1, the stop button sets TestStopFlg instead of queuing a stop job.
         lVal.NowTesttingFlg = 1                 'メインループを抜ける為
@@ -265,7 +265,7 @@ Friend Class frmTestMain
                 ' then asks whether to keep the interrupted run, and Yes keeps it like a normal
                 ' one.
                 lTCount2 = lTCount      'Test is End
-                lRet = SetDefMessage(16, "")
+                lRet = SetDefMessage(DefRegistData, "")
             Else
                 lRet = MsgBoxResult.Yes
             End If
@@ -394,25 +394,25 @@ Friend Class frmTestMain
         If lRet >= 0 Then
             Select Case lRet
                 Case 1  '手動停止
-                    SetDefMessage(17, "")
+                    SetDefMessage(DefMsgManualStop, "")
                 Case 2  'EMS
-                    SetDefMessage(18, "")
+                    SetDefMessage(DefMsgEMSStop, "")
                 Case 3  'リミット
-                    SetDefMessage(19, "")
+                    SetDefMessage(DefMsgLimitSW1On, "")
                 Case 4  'リミット
-                    SetDefMessage(20, "")
+                    SetDefMessage(DefMsgLimitSW2On, "")
                 Case 5  '異常トルク(Detorque or Free)
-                    SetDefMessage(21, "")
+                    SetDefMessage(DefSampleMax, "")
             End Select
 
         Else
             Select Case lRet
                 Case DefCommandError
-                    SetDefErrMessage(19, "")
+                    SetDefErrMessage(DefCommandErr, "")
                 Case DefStartError
-                    SetDefErrMessage(18, "")
+                    SetDefErrMessage(DefTestStartErr, "")
                 Case DefSettingError
-                    SetDefErrMessage(20, "")
+                    SetDefErrMessage(DefSettingErr, "")
             End Select
         End If
 
@@ -1655,7 +1655,7 @@ EndRtn:
 EndRtn:
         ' EndRtn is also reached after success, where Err.Number is 0 and no message is shown.
         If Err.Number <> 0 Then
-            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(21).StrMessage & CStr(Err.Number), VELNOVEX.BaseObjectString.ErrMsg(21).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(21).CmdAttr2, "")
+            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(DefDataSaveErr).StrMessage & CStr(Err.Number), VELNOVEX.BaseObjectString.ErrMsg(DefDataSaveErr).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(DefDataSaveErr).CmdAttr2, "")
 
         End If
         Err.Clear()
@@ -1703,7 +1703,7 @@ EndRtn:
             'プログレスバー作成
             frmProgressBar.MdiParent = frmAppMain
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = VELNOVEX.BaseObjectString.NomalMsg(33).StrMessage
+            frmProgressBar.Label1.Text = VELNOVEX.BaseObjectString.NomalMsg(DefSaveFSData).StrMessage
             ProgressBarSet2("init", 0)
             ProgressBarSet2("max", gGDatCount)
         Else
@@ -1723,7 +1723,7 @@ EndRtn:
         WriteLine(lF, ValProguramName, ValProguramVersion)
         WriteLine(lF, DefGraphDataMark)
 
-        WriteLine(lF, VELNOVEX.BaseObjectString.NomalMsg(71).StrMessage, VELNOVEX.BaseObjectString.NomalMsg(69).StrMessage, VELNOVEX.BaseObjectString.NomalMsg(70).StrMessage)
+        WriteLine(lF, VELNOVEX.BaseObjectString.NomalMsg(DefMsgTimeItem).StrMessage, VELNOVEX.BaseObjectString.NomalMsg(DefMsgForceItem).StrMessage, VELNOVEX.BaseObjectString.NomalMsg(DefMsgDisplItem).StrMessage)
         WriteLine(lF, lVal.TimeItem(0).cUnit, lVal.ForceItem(0).cUnit, lVal.DisplItem(0).cUnit)
 
         'データを保存
@@ -1765,7 +1765,7 @@ CancelRtn:
         Err.Clear()
 
         If lRes <> 0 Then
-            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(22).StrMessage & CStr(lRes), VELNOVEX.BaseObjectString.ErrMsg(22).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(22).CmdAttr2, "")
+            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(DefGraphSaveErr).StrMessage & CStr(lRes), VELNOVEX.BaseObjectString.ErrMsg(DefGraphSaveErr).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(DefGraphSaveErr).CmdAttr2, "")
         End If
 
         SaveData = lRes
@@ -1803,7 +1803,7 @@ CancelRtn:
             'プログレスバー作成
             frmProgressBar.MdiParent = frmAppMain
             frmProgressBar.Show()
-            frmProgressBar.Label1.Text = VELNOVEX.BaseObjectString.NomalMsg(34).StrMessage
+            frmProgressBar.Label1.Text = VELNOVEX.BaseObjectString.NomalMsg(DefLoadFSData).StrMessage
             ProgressBarSet2("init", 0)
             ProgressBarSet2("max", 65000)
         Else
@@ -1900,7 +1900,7 @@ CancelRtn:
 
         If lRes <> 0 Then
 
-            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(23).StrMessage & CStr(lRes), VELNOVEX.BaseObjectString.ErrMsg(23).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(23).CmdAttr2, "")
+            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(DefGraphLoadErr).StrMessage & CStr(lRes), VELNOVEX.BaseObjectString.ErrMsg(DefGraphLoadErr).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(DefGraphLoadErr).CmdAttr2, "")
         End If
         LoadData = lRes
     End Function
@@ -1989,7 +1989,7 @@ EndRtn:
         Err.Clear()
 
         If lRes <> 0 Then
-            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(23).StrMessage & CStr(lRes), VELNOVEX.BaseObjectString.ErrMsg(23).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(23).CmdAttr2, "")
+            SetMessage(VELNOVEX.BaseObjectString.ErrMsg(DefGraphLoadErr).StrMessage & CStr(lRes), VELNOVEX.BaseObjectString.ErrMsg(DefGraphLoadErr).CmdAttr1 + VELNOVEX.BaseObjectString.ErrMsg(DefGraphLoadErr).CmdAttr2, "")
         End If
         LoadOverData = lRes
     End Function
@@ -2010,28 +2010,28 @@ EndRtn:
         DataGridView1.Columns(2).HeaderText = lVal.DisplItem(0).cUnit
 
         '正方向ピーク荷重
-        DataGridView1(0, 0).Value = VELNOVEX.BaseObjectString.NomalMsg(35).StrMessage
+        DataGridView1(0, 0).Value = VELNOVEX.BaseObjectString.NomalMsg(DefPPeakBreak).StrMessage
         ' The indexer takes the column first, then the row.
         DataGridView1(1, 0).Value = Format(lVal.TotalData.StandR.PPeakForce, lVal.ForceItem(0).cFormat)
         DataGridView1(2, 0).Value = Format(lVal.TotalData.StandR.PPeakDispl, lVal.DisplItem(0).cFormat)
 
         '負方向ピーク荷重
-        DataGridView1(0, 1).Value = VELNOVEX.BaseObjectString.NomalMsg(36).StrMessage
+        DataGridView1(0, 1).Value = VELNOVEX.BaseObjectString.NomalMsg(DefNPeakAPeak).StrMessage
         DataGridView1(1, 1).Value = Format(lVal.TotalData.StandR.NPeakFoece, lVal.ForceItem(0).cFormat)
         DataGridView1(2, 1).Value = Format(lVal.TotalData.StandR.NPeakDispl, lVal.DisplItem(0).cFormat)
 
         '上昇位置トリガー荷重
-        DataGridView1(0, 2).Value = VELNOVEX.BaseObjectString.NomalMsg(37).StrMessage
+        DataGridView1(0, 2).Value = VELNOVEX.BaseObjectString.NomalMsg(DefTriggerPoint).StrMessage
         DataGridView1(1, 2).Value = Format(lVal.TotalData.StandR.TriggerPForce, lVal.ForceItem(0).cFormat)
         DataGridView1(2, 2).Value = Format(lVal.TotalData.StandR.TriggerPDispl, lVal.DisplItem(0).cFormat)
 
         '戻り位置トリガー荷重
-        DataGridView1(0, 3).Value = VELNOVEX.BaseObjectString.NomalMsg(38).StrMessage
+        DataGridView1(0, 3).Value = VELNOVEX.BaseObjectString.NomalMsg(DefReturnPoint).StrMessage
         DataGridView1(1, 3).Value = Format(lVal.TotalData.StandR.ReturnPForce, lVal.ForceItem(0).cFormat)
         DataGridView1(2, 3).Value = Format(lVal.TotalData.StandR.ReturnPDispl, lVal.DisplItem(0).cFormat)
 
         'テストカウンタ
-        DataGridView1(0, 4).Value = VELNOVEX.BaseObjectString.NomalMsg(39).StrMessage
+        DataGridView1(0, 4).Value = VELNOVEX.BaseObjectString.NomalMsg(DefTsetCount).StrMessage
         DataGridView1(1, 4).Value = Format(lVal.TotalData.StandR.TestCountNow, "000000")
         DataGridView1(2, 4).Value = Format(lVal.TotalData.StandR.TestCountSet, "000000")
 
