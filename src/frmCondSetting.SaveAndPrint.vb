@@ -150,9 +150,8 @@ ExitLoop:
         End If
 		Err.Clear()
 		If Chk_Error Then
-			' A nonzero result shows error message 25 with the number appended.
-			i = 25
-            SetMessage(ErrMsg(i).StrMessage & CStr(Chk_Error), CShort(ErrMsg(i).CmdAttr1 + ErrMsg(i).CmdAttr2), "")
+			' A nonzero result shows the save error message with the number appended.
+            SetMessage(ErrMsg(DefSettingSaveErr).StrMessage & CStr(Chk_Error), CShort(ErrMsg(DefSettingSaveErr).CmdAttr1 + ErrMsg(DefSettingSaveErr).CmdAttr2), "")
 		End If
 		SaveSetting = Chk_Error
 		
