@@ -88,6 +88,7 @@ Friend Class frmPrintDebug
 				MsgBox("OK To Next Page", MsgBoxStyle.OkOnly)
 				Picture1.Image = Nothing
 			End If
+			PageImage.Dispose()
 		Next iCnt
 	End Sub
 	
