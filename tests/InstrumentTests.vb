@@ -221,6 +221,38 @@ Public Class InstrumentTests
         Assert.Equal(1S, cellCh)
     End Sub
 
+    ' Once a test has run, the conditions tab locks its inputs, those inside the frames too (the
+    ' lock is on by default); New test frees them, and the timer box that test type 1 keeps
+    ' disabled stays disabled.
+    <Fact>
+    Public Sub ConditionsLockedAfterATestAndFreedByNewTest()
+        Dim c As frmCondSetting = Nothing, locked, freed, timeBox As Boolean
+        Const tab As String = "TestConditionTabJob"
+        Dim steps As New List(Of Func(Of Boolean))(RunTest())
+        steps.AddRange({Act(Sub()
+                                c = Forms.frmCondSetting
+                                Forms.frmDispChange.ChengeTabSelect(2)
+                            End Sub),
+                        Act(Sub()
+                                locked = Not c.OptTestType1.Enabled AndAlso Not c.TxtTester.Enabled
+                                Forms.frmDispChange.ChengeTabSelect(1)
+                            End Sub, tab),
+                        Job(Sub()
+                                Answers.Enqueue("No")
+                                Forms.frmAppMain.MnuNewTest_Click(Nothing, Nothing)
+                            End Sub),
+                        Act(Sub() Forms.frmDispChange.ChengeTabSelect(2)),
+                        Act(Sub()
+                                freed = c.OptTestType1.Enabled AndAlso c.TxtTester.Enabled
+                                timeBox = c.TxtTestTime.Enabled
+                                Forms.frmDispChange.ChengeTabSelect(1)
+                            End Sub, tab)})
+        RunFromDefaults(steps.ToArray())
+        Assert.True(locked)
+        Assert.True(freed)
+        Assert.False(timeBox)
+    End Sub
+
     ' Offline closes the port; Online reopens it and the panel reads the stand again.
     <Fact>
     Public Sub OfflineThenOnlineReopensThePort()
