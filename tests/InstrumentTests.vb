@@ -133,20 +133,31 @@ Public Class InstrumentTests
     End Sub
 
     ' Start on the test tab runs the stand's test: the curve's samples, the peak from the
-    ' stand-in's model (stops at SM4100 = 100 N) and a totals row with that peak.
+    ' stand-in's model (stops at SM4100 = 100 N) and a totals row with that peak. The stand is
+    ' lowered below its displacement zero first, so the run starts at a negative displacement.
     <Fact>
     Public Sub TestRunDrawsTheCurveAndAddsATotalsRow()
-        Dim n As Integer, peak As Single, cell As String = ""
-        RunFromDefaults(Act(Sub()
+        Dim n As Integer, peak, d0 As Single, cell As String = "", t0 As Date
+        RunFromDefaults(Act(Sub() Forms.frmAmpCondition.CmdDZKey.PerformClick()),
+                   Act(Sub()
+                           Mouse(Forms.frmAmpCondition.CmdDownKey, True)
+                           t0 = Now
+                       End Sub),
+                   Wait(Function() (Now - t0).TotalSeconds > 0.8),
+                   Act(Sub() Mouse(Forms.frmAmpCondition.CmdDownKey, False)),
+                   Wait(Function() (Now - t0).TotalSeconds > 1.5),
+                   Act(Sub()
                            Answers.Enqueue("Yes")
                            Forms.frmTestMain.CmdStartKey.PerformClick()
                        End Sub),
                    Act(Sub()
                            n = gGDatCount
+                           d0 = gGraph(0).Displ
                            peak = lVal.TotalData.StandR.PPeakForce
                            cell = Forms.frmTotalData.MSFlexGrid1.get_TextMatrix(2, 1)
                        End Sub))
         Assert.True(n > 100, "samples " & n)
+        Assert.True(d0 < -0.3, "first displacement " & d0)
         Assert.InRange(peak, 100.0!, 101.0!)
         Assert.Equal(Format(peak, lVal.ForceItem(0).cFormat), cell)
     End Sub
