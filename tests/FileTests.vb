@@ -114,6 +114,24 @@ Public Class FileTests
         End Try
     End Sub
 
+    ' A language file that replaces one built-in message keeps the rest of the table.
+    <Fact>
+    Public Sub LanguageFileMessageKeepsTheOtherMessages()
+        Dim prm = AppDomain.CurrentDomain.BaseDirectory & "/English.prm", keep = File.ReadAllText(prm)
+        Dim last As Integer, text As String = ""
+        Try
+            File.WriteAllText(prm, keep & "4,11,Nothing to show.,0,64,*" & vbCrLf)
+            RunProgram(Job(Sub()
+                               last = UBound(BaseObjectString.NomalMsg)
+                               text = BaseObjectString.NomalMsg(DefNoData).StrMessage
+                           End Sub))
+        Finally
+            File.WriteAllText(prm, keep)
+        End Try
+        Assert.Equal(83, last)
+        Assert.Equal("Nothing to show.", text)
+    End Sub
+
     ' /init all (FileInit 23) and /init sys (1) rebuild and rewrite the command table, a plain
     ' start (0) and /init prj (2) load it; the table is complete either way.
     <Fact>
