@@ -186,7 +186,7 @@ Public Class GraphTests
                         sc.DrawToBitmap(b, New Drawing.Rectangle(0, 0, sc.Width, sc.Height))
                         px = b.GetPixel(392, 90)
                     End Using
-                    OnOpen(Of frmPrinterSelect)(Sub(f) printers = Lines(f.List1))
+                    OnOpen(Of frmPrinterSelect)(Sub(f) printers = Lines(f.List1), Function(f) f.List1.Items.Count > 0)
                     Using sel As New frmPrinterSelect
                         sel.ShowDialog()
                     End Using
