@@ -94,7 +94,7 @@ Friend Class frmStandMaintenance
             FileClose(FileNo)
         End If
 ExitErr:
-        If FileNo <> 0 Then FileClose(FileNo)
+        If Err.Number <> 0 AndAlso FileNo <> 0 Then FileClose(FileNo)
     End Sub
 
     Private Sub UploadCondition()
