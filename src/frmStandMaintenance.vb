@@ -68,7 +68,8 @@ Friend Class frmStandMaintenance
         Dim lstr As String
 
         lstr = ""                                                               'ファイル名
-        ' Any runtime error skips to the end silently; rows already added stay in the list.
+        ' Any runtime error skips to the end and shows the file error; rows already added stay in
+        ' the list.
         On Error GoTo ExitErr
 
         List1.Items.Clear()
@@ -94,7 +95,10 @@ Friend Class frmStandMaintenance
             FileClose(FileNo)
         End If
 ExitErr:
-        If Err.Number <> 0 AndAlso FileNo <> 0 Then FileClose(FileNo)
+        If Err.Number <> 0 Then
+            If FileNo <> 0 Then FileClose(FileNo)
+            SetMessage(ErrMsg(DefSystemSaveErr).StrMessage & CStr(Err.Number), ErrMsg(DefSystemSaveErr).CmdAttr1 + ErrMsg(DefSystemSaveErr).CmdAttr2, "")
+        End If
     End Sub
 
     Private Sub UploadCondition()

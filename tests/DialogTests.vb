@@ -67,7 +67,7 @@ Public Class DialogTests
     End Sub
 
     ' Maintenance's Save condition lists the version, model and stand number replies and saves
-    ' them to the file named in the dialog.
+    ' them to the file named in the dialog; a file that can't be written gives the file error.
     <Fact>
     Public Sub MaintenanceListsVersionModelAndStandNo()
         Dim rows As New List(Of String), saved = "/tmp/velnovex-stand-" & Guid.NewGuid().ToString("N") & ".dat"
@@ -76,6 +76,8 @@ Public Class DialogTests
                                                               Answers.Enqueue(saved)
                                                               f.CmdOpereation(0).PerformClick()
                                                               rows = Lines(f.List1)
+                                                              Answers.Enqueue("/proc/velnovex.dat")
+                                                              f.CmdOpereation(0).PerformClick()
                                                           End Sub)
                            Forms.frmAppMain.MnuMaintenance_Click(Nothing, Nothing)
                        End Sub))
@@ -84,6 +86,7 @@ Public Class DialogTests
         Assert.EndsWith(":#SN STANDIN", rows(1))
         Assert.EndsWith(":#MN 01", rows(2))
         Assert.True(New FileInfo(saved).Length > 0)
+        Assert.Contains(Shown, Function(m) m.StartsWith("file system error No."))
     End Sub
 
     ' Board inspection (/disp BordInspection's form): the I/O loop-back check, D/A zero up,
