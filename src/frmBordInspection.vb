@@ -335,6 +335,7 @@ Friend Partial Class frmBordInspection
                     frmAppMain.JobFlgSet(0)
                 Case DefFramHide
                     lstr = "Hide"
+                    frmAppMain.JobFlgSet(0)
             End Select
         Loop Until lstr = "Hide"
         Frame4.Visible = False

@@ -90,10 +90,11 @@ Public Class DialogTests
     End Sub
 
     ' Board inspection (/disp BordInspection's form): the I/O loop-back check, D/A zero up,
-    ' and the password, model and stand-number writes verified by reading back.
+    ' the password, model and stand-number writes verified by reading back, and the stand panel
+    ' shown again after its hide button.
     <Fact>
     Public Sub BoardInspectionChecksIoDaAndWritesStandData()
-        Dim text As String = "", da As String = "", box As String = "", model As String = ""
+        Dim text As String = "", da As String = "", box As String = "", model As String = "", panel As New List(Of Boolean)
         RunProgram(Act(Sub()
                            OnOpen(Of frmBordInspection)(Sub(f)
                                                             f.Command2.PerformClick()
@@ -109,6 +110,15 @@ Public Class DialogTests
                                                             f.Text2.Text = "000001" : f.Text3.Text = "STANDIN" : f.Text4.Text = "01"
                                                             f.Command8.PerformClick()
                                                             text = f.Text1.Text
+                                                            Dim hide As New System.Windows.Forms.Timer With {.Interval = 300}
+                                                            AddHandler hide.Tick, Sub()
+                                                                                      panel.Add(f.Frame4.Visible)
+                                                                                      f.Command19.PerformClick()
+                                                                                  End Sub
+                                                            hide.Start()
+                                                            f.MnuStandContorol.PerformClick()
+                                                            f.MnuStandContorol.PerformClick()
+                                                            hide.Dispose()
                                                         End Sub)
                            Forms.frmBordInspection.ShowDialog()
                        End Sub))
@@ -118,5 +128,6 @@ Public Class DialogTests
         Assert.Equal("#DA1 " & box, da)
         Assert.Equal("#SN MODEL2", model)
         Assert.Equal(6, Split(text, "....Setting OK").Length - 1)
+        Assert.Equal({True, True}, panel)
     End Sub
 End Class
