@@ -447,15 +447,15 @@ Friend Class frmTestMain
 
     ''' <summary>
     ''' Waits for non-empty lines and accepts if any of the next three contains lCmd, ignoring case.
-    ''' Returns -1 after three misses. None of the waits has a timeout, so a silent line keeps the
-    ''' caller here.
+    ''' Returns -1 after three misses, or once lVal.TimeOut tenths of a second pass without a line.
     ''' </summary>
     Private Function CmdRecveCheck(ByVal lCmd As String) As Short
         Dim lBuf As String
+        Dim lStartTime As Integer = timeGetTime
 
         Do
             lBuf = RsInput()
-        Loop While lBuf = ""
+        Loop While lBuf = "" And timeGetTime - lStartTime < lVal.TimeOut * 100
         If InStr(lBuf, lCmd, CompareMethod.Text) <> 0 Then
             CmdRecveCheck = 0
             Exit Function
@@ -464,7 +464,7 @@ Friend Class frmTestMain
         'メータモードだと笑顔が送られてくる対策
         Do
             lBuf = RsInput()
-        Loop While lBuf = ""
+        Loop While lBuf = "" And timeGetTime - lStartTime < lVal.TimeOut * 100
         If InStr(lBuf, lCmd, CompareMethod.Text) <> 0 Then
             CmdRecveCheck = 0
             Exit Function
@@ -472,7 +472,7 @@ Friend Class frmTestMain
 
         Do
             lBuf = RsInput()
-        Loop While lBuf = ""
+        Loop While lBuf = "" And timeGetTime - lStartTime < lVal.TimeOut * 100
         If InStr(lBuf, lCmd, CompareMethod.Text) <> 0 Then
             CmdRecveCheck = 0
             Exit Function

@@ -285,7 +285,8 @@ Public Class InstrumentTests
     End Sub
 
     ' CmdInput's reply rules, against a far end this test answers: NG is retried (a good reply
-    ' after NG gives 0, three NG give 6), NO gives 10, silence is a time-out (8).
+    ' after NG gives 0, three NG give 6), NO gives 10, silence is a time-out (8); a test start
+    ' whose command is never echoed gives up (-1).
     <Fact>
     Public Sub CmdInputRetriesNgStopsOnNoAndTimesOut()
         Dim link = "/tmp/velnovex-rule." & Process.GetCurrentProcess().Id
@@ -332,11 +333,12 @@ Public Class InstrumentTests
                                run({"NG", "NG", "NG"}, 10)
                                run({"NO"}, 10)
                                run({}, 2)
+                               res.Add(CStr(GetType(frmTestMain).GetMethod("CmdRecveCheck", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.frmTestMain, {"#ST"})))
                                ComInitJob(0)
                                lComm.PortNo.Data = "8"
                                ComInitJob(1)
                            End Sub))
-            Assert.Equal({"0 #VR V9", "6 NG", "10 NO", "8 "}, res)
+            Assert.Equal({"0 #VR V9", "6 NG", "10 NO", "8 ", "-1"}, res)
         Finally
             socat.Kill()
         End Try
