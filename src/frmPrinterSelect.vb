@@ -8,6 +8,7 @@ Friend Class frmPrinterSelect
 	Inherits System.Windows.Forms.Form
 	
 	Private strMyPrinter As String
+	Private Declare Function SetDefaultPrinter Lib "winspool.drv" Alias "SetDefaultPrinterA" (ByVal pszPrinter As String) As Integer
 	
 	''' <summary>
 	''' Runs on every activation, so the list is rebuilt and the current printer reselected each
@@ -60,10 +61,11 @@ Friend Class frmPrinterSelect
 		'使用されるデバイス名を保持
 		strMyPrinter = VB6.GetItemString(Me.List1, Me.List1.SelectedIndex)
 		
-		' The chosen list text is matched against installed printers by exact device name.
+		' The chosen list text is matched against installed printers by exact device name, and the
+		' match becomes the default printer, which each new Printer prints on.
 		For	Each X In Printers
 			If X.DeviceName = strMyPrinter Then
-				dummy = X
+				SetDefaultPrinter(X.DeviceName)
 			End If
 		Next X
 		

@@ -175,23 +175,38 @@ Public Class GraphTests
         Assert.True(about)
     End Sub
 
-    ' The amp panel paints its Power Packs lines, and the printer dialog lists the CUPS
-    ' printer PDF.
+    ' The amp panel paints its Power Packs lines; the printer dialog lists the CUPS printers,
+    ' and the one picked there becomes the printer that prints use.
     <Fact>
     Public Sub AmpPanelShapesAndPrinterListShow()
-        Dim px As Drawing.Color, printers As New List(Of String)
-        RunFromDefaults(Job(Sub()
-                    Dim sc = Forms.frmAmpCondition.ShapeContainer1
-                    Using b As New Drawing.Bitmap(sc.Width, sc.Height)
-                        sc.DrawToBitmap(b, New Drawing.Rectangle(0, 0, sc.Width, sc.Height))
-                        px = b.GetPixel(392, 90)
-                    End Using
-                    OnOpen(Of frmPrinterSelect)(Sub(f) printers = Lines(f.List1), Function(f) f.List1.Items.Count > 0)
-                    Using sel As New frmPrinterSelect
-                        sel.ShowDialog()
-                    End Using
-                End Sub))
+        Dim px As Drawing.Color, printers As New List(Of String), chosen As String = ""
+        Dim pick = Sub(name As String)
+                       OnOpen(Of frmPrinterSelect)(Sub(f)
+                                                       printers = Lines(f.List1)
+                                                       f.List1.SelectedIndex = printers.IndexOf(name)
+                                                       f.CmdOKButton.PerformClick()
+                                                   End Sub, Function(f) f.List1.Items.Count > 1)
+                       Using sel As New frmPrinterSelect
+                           sel.ShowDialog()
+                       End Using
+                   End Sub
+        Process.Start("lpadmin", "-p PDF2 -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E").WaitForExit()
+        Try
+            RunFromDefaults(Job(Sub()
+                        Dim sc = Forms.frmAmpCondition.ShapeContainer1
+                        Using b As New Drawing.Bitmap(sc.Width, sc.Height)
+                            sc.DrawToBitmap(b, New Drawing.Rectangle(0, 0, sc.Width, sc.Height))
+                            px = b.GetPixel(392, 90)
+                        End Using
+                        pick("PDF2")
+                        chosen = New Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6.Printer().DeviceName
+                        pick("PDF")
+                    End Sub))
+        Finally
+            Process.Start("lpadmin", "-x PDF2").WaitForExit()
+        End Try
         Assert.Equal(Drawing.Color.Gray.ToArgb(), px.ToArgb())
         Assert.Contains("PDF", printers)
+        Assert.Equal("PDF2", chosen)
     End Sub
 End Class

@@ -31,6 +31,8 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
         Public Sub New()
             Reset()
+            ' Mono reads the default printer again only when it lists the printers.
+            Dim listed = PrinterSettings.InstalledPrinters
         End Sub
 
         ' Empty means the system's default printer.

@@ -1,9 +1,10 @@
 /* Stands in for the Windows DLL functions the program calls (winmm timeGetTime, kernel32 Sleep,
-   user32 GetAsyncKeyState and SetWindowPos), mapped by <dllmap> in src/App.config. Signatures
-   follow the VB Declares (Integer = int32, Short = int16).
+   user32 GetAsyncKeyState and SetWindowPos, winspool SetDefaultPrinterA), mapped by <dllmap> in
+   src/App.config. Signatures follow the VB Declares (Integer = int32, Short = int16).
    GetAsyncKeyState reads the key's real state on $DISPLAY; it reports only "down" (0x8000), never
    the pressed-since-last-call bit. SetWindowPos only returns success: a WinForms handle on Mono
    is not a Win32 window, and nothing here changes stacking. */
+#include <stdlib.h>
 #include <time.h>
 #include <stdint.h>
 #include <X11/Xlib.h>
@@ -70,4 +71,11 @@ int16_t GetAsyncKeyState(int32_t vk)
 int32_t SetWindowPos(int32_t hwnd, int32_t after, int32_t x, int32_t y, int32_t cx, int32_t cy, int32_t flags)
 {
 	return 1;
+}
+
+/* The named CUPS queue becomes this process's default printer (LPDEST, which CUPS reads when
+   the printers are listed); Windows makes it the user's default. */
+int32_t SetDefaultPrinterA(const char *name)
+{
+	return name && *name && setenv("LPDEST", name, 1) == 0;
 }
