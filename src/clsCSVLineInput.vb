@@ -16,8 +16,8 @@ Friend Class ClsCSVLineInput
     Const DefEndMake As String = "*"
 
     ''' <summary>
-    ''' Shared by both methods and kept between calls, so a file opened in one call can be read or
-    ''' written in a later one.
+    ''' Shared by both methods and kept between calls, so a file SetData opened in one call is read
+    ''' on in a later one.
     ''' </summary>
     Dim fnum As Short
 
@@ -60,13 +60,11 @@ Friend Class ClsCSVLineInput
             Loop While (EOF(fnum) = False)
             FileClose(fnum)
         ElseIf lstus = 1 Then
-            ' When a file name is passed, no file is opened here and output goes to the file
-            ' number already held in fnum.
             If lFName = "" Then
                 lFName = ObjectAttrFileName
-                fnum = FreeFile()
-                FileOpen(fnum, lFName, OpenMode.Output)
             End If
+            fnum = FreeFile()
+            FileOpen(fnum, lFName, OpenMode.Output)
             For i = 0 To lPutno - 1
                 PrintLine(fnum, lStrbuf(i))
             Next

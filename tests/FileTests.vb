@@ -179,7 +179,7 @@ Public Class FileTests
     End Sub
 
     ' Record codes of the settings reader: 0 a record, 99 a comment or blank line, 62 the last
-    ' record, 999 (error 53 in lcnt) a missing file.
+    ' record, 999 (error 53 in lcnt) a missing file. The writer puts the lines in the file named.
     <Fact>
     Public Sub CsvReaderRecordCodes()
         Dim f = TempDir() & "/a.prm", r As New ClsCSVLineInput, o() As Object = Nothing, n As Integer, codes As New List(Of String)
@@ -192,6 +192,9 @@ Public Class FileTests
         ReDim o(0) : n = 0
         Assert.Equal(999S, r.SetData(o, n, f & ".none"))
         Assert.Equal(53, n)
+        Dim lines() As String = {"a", "b"}
+        Assert.Equal(0S, r.PutData(1, lines, 2, f & ".out"))
+        Assert.Equal({"a", "b"}, File.ReadAllLines(f & ".out"))
     End Sub
 
     ' Saved files are refused (error 321) unless their first field holds "LANLALIN-"; an empty
