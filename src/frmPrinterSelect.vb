@@ -54,7 +54,6 @@ Friend Class frmPrinterSelect
 	
 	Private Sub CmdOKButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOKButton.Click
 		
-		Dim dummy As New Printer
 		Dim X As Printer
 		
 		'リストボックスの選択番号により現在のプリンターで

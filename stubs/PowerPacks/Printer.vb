@@ -31,14 +31,16 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
 
         Public Sub New()
             Reset()
-            ' Mono reads the default printer again only when it lists the printers.
-            Dim listed = PrinterSettings.InstalledPrinters
         End Sub
 
         ' Empty means the system's default printer.
         Public Property DeviceName As String
             Get
-                If String.IsNullOrEmpty(_dev) Then Return New PrinterSettings().PrinterName
+                If String.IsNullOrEmpty(_dev) Then
+                    ' Mono reads the default printer again only when it lists the printers.
+                    Dim listed = PrinterSettings.InstalledPrinters
+                    Return New PrinterSettings().PrinterName
+                End If
                 Return _dev
             End Get
             Set(value As String)
@@ -119,7 +121,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             Dim i As Integer = 0
             Using doc As New PrintDocument()
                 doc.PrintController = New StandardPrintController()
-                If Not String.IsNullOrEmpty(_dev) Then doc.PrinterSettings.PrinterName = _dev
+                doc.PrinterSettings.PrinterName = DeviceName
                 Dim pg As PageSettings = doc.DefaultPageSettings
                 For Each ps As System.Drawing.Printing.PaperSize In doc.PrinterSettings.PaperSizes
                     If ps.RawKind = PaperSize Then pg.PaperSize = ps : Exit For
