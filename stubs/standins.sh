@@ -20,5 +20,10 @@ mkdir -p "$HOME/Desktop"   # Mono's file dialogs fall back to it when their last
 tty=/tmp/velnovex-tty.$$
 socat pty,raw,echo=0,link=$tty.0 pty,raw,echo=0,link=$tty.1 & pids+=($!)
 for i in $(seq 50); do [ -e $tty.1 ] && break; sleep 0.1; done
-mono "$top/stubs/Instrument/bin/Debug/net48/Instrument.exe" $tty.1 ${INSTRUMENT_VERSION:-V801} 2>>/tmp/velnovex-instrument.log & pids+=($!)
+# The instrument stand-in, started afresh (its stand back at rest) when tests/run.sh runs a class again.
+instrument_up() {
+  [ -n "$instrument" ] && kill "$instrument" && wait "$instrument" 2>/dev/null
+  mono "$top/stubs/Instrument/bin/Debug/net48/Instrument.exe" $tty.1 ${INSTRUMENT_VERSION:-V801} 2>>/tmp/velnovex-instrument.log & instrument=$!; pids+=($!)
+}
+instrument_up
 export COMPORT8=$tty.0 MONO_IOMAP=all

@@ -13,7 +13,18 @@ set +e
 # own, and the test that leaves the program's Visual Basic file state unusable for later starts
 # (the /init test reads the settings files outside a start) runs last, alone.
 alone="VELNOVEX.Tests.FileTests.InitSwitchesRebuildOrLoadTheSettingsFiles"
-xunit() { mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none "$@"; }
+# Now and then Mono itself dies of a heap fault (seen: "double free or corruption" as its finalizer
+# frees a delegate's native wrapper, a crash in its domain unloader, "realloc(): invalid old size"),
+# at no fixed test. A process killed by a signal runs once more, on a fresh instrument stand-in;
+# a failed assertion ends the process with exit code 1 and is not run again.
+xunit() {
+  for t in 1 2; do
+    MONO_DEBUG=no-gdb-backtrace mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe Tests.dll -noshadow -parallel none "$@"; r=$?
+    [ $r -lt 128 ] && break
+    echo "Mono died (exit code $r): once more"; instrument_up
+  done
+  return $r
+}
 rm -f results*.xml
 if [ $# -gt 0 ]; then xunit -xml results.xml "$@"; rc=$?
 else
